@@ -1,4 +1,4 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Friend Class FormCond
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Friend Class FormCond
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。

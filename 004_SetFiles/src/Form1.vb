@@ -118,17 +118,14 @@ Friend Class Form1
         Else
             Dim shortcutCLSID As New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8")
             Dim shellType As Type = Type.GetTypeFromCLSID(shortcutCLSID)
-            ' The shell object is created from its CLSID, and both COM objects are released right
-            ' after saving.
-            wShell = Activator.CreateInstance(shellType)
+            ' The shell object is created by its ProgId, which finds the class of that name.
+            wShell = CreateObject("WScript.Shell")
 
             Dim sc As IWshRuntimeLibrary.IWshShortcut = wShell.CreateShortcut(BelvarenN)
             sc.TargetPath = BelvarenP
             sc.WorkingDirectory = Dfolder
 
             sc.Save()
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(sc)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(wShell)
             ' デスクトップにコピー
             DesktopP = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "ドリオス.lnk")
             ' An existing desktop shortcut is never overwritten.

@@ -1,0 +1,7 @@
+#!/bin/bash
+# Builds every part into bin/ and runs all tests under Xvfb; prints the runner's summary.
+set -o pipefail
+cd "$(dirname "$0")"
+dotnet build Dorios.slnx -v q -nologo || exit 1
+RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+MONO_IOMAP=all xvfb-run -a mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -parallel none
