@@ -507,7 +507,7 @@ Friend Class FormData
                     DoReadPara(AM, BM, I1, J1, J2, A, B)
                     DataGridView1.CurrentCell = DataGridView1.Rows(I1 - 1).Cells(J1 - 1)
                     SetSelectCells(DataGridView1, I1, J1, I1, J2)
-                    SetBlockData(DataGridView1, I1, J1, I2, J2, A) : ChangeF = True
+                    SetBlockData(DataGridView1, I1, J1, I1, J2, A) : ChangeF = True
                     SetChangedStud(1, I1, J1, I1, J2)
                 Next N1
         End Select
@@ -557,7 +557,7 @@ Friend Class FormData
                     DoReadPara(AM, BM, I1, J1, J2, A, B)
                     DataGridView1.CurrentCell = DataGridView1.Rows(I1 - 1).Cells(J1 - 1)
                     SetSelectCells(DataGridView1, I1, J1, I1, J2)
-                    SetBlockData(DataGridView1, I1, J1, I2, J2, B) : ChangeF = True
+                    SetBlockData(DataGridView1, I1, J1, I1, J2, B) : ChangeF = True
                     SetChangedStud(1, I1, J1, I1, J2)
                 Next N1
         End Select

@@ -679,7 +679,11 @@ Friend Class FormMain
 
     Private Sub mnuHomePage_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHomePage.Click
         Try
-            Call System.Diagnostics.Process.Start("http://www.zalvolix.example/")
+            If Type.GetType("Mono.Runtime") Is Nothing Then
+                Call System.Diagnostics.Process.Start("http://www.zalvolix.example/")
+            Else 'Mono の ShellExecute は xdg-open を見つけても起動しない
+                Call System.Diagnostics.Process.Start("xdg-open", "http://www.zalvolix.example/")
+            End If
         Catch ex As Exception
             SystemError(ex)
         End Try
