@@ -80,3 +80,20 @@ Public Class ScreenTests
     End Sub
 End Class
 End Namespace
+
+Namespace DoriosE
+Public Class PrintStyleTests
+    ' DoriosE's 印刷スタイル is stored when it closes (FormMain_FormClosed) and read back at the next start.
+    <Fact>
+    Public Sub PrintStyleIsKeptAcrossARestart()
+        Dim NP = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim Main As New FormMain
+        PaperKind = "A5" : PaperLand = True : PrinterMarginTop = 12 : PrinterMarginLeft = 18 : PrinterFontName = "ＭＳ ゴシック" : PrinterFontSize = 13
+        GetType(FormMain).GetMethod("FormMain_FormClosed", NP).Invoke(Main, {Main, New FormClosedEventArgs(CloseReason.UserClosing)})
+        PaperKind = "B4" : PaperLand = False : PrinterMarginTop = 10 : PrinterMarginLeft = 10 : PrinterFontName = "ＭＳ 明朝" : PrinterFontSize = 11
+        GetType(FormMain).GetMethod("LoadPrintCond", NP).Invoke(Main, Nothing)
+        DeleteSetting(ProjectSubFolder, "PrintCond")
+        Assert.Equal({"A5", "True", "12", "18", "ＭＳ ゴシック", "13"}, {PaperKind, CStr(PaperLand), CStr(PrinterMarginTop), CStr(PrinterMarginLeft), PrinterFontName, CStr(PrinterFontSize)})
+    End Sub
+End Class
+End Namespace

@@ -81,6 +81,82 @@ Public Class VelviZoTests
         F.Close()
     End Sub
 
+    ' A data window makes FormMain (its MDI parent) show; its Load reads the folders beside the tests.
+    Private Function DataWindow(ByVal No As Integer) As VelviZo.FormData
+        Dim F As VelviZo.FormData = Nothing
+        Answer(DialogResult.OK, Sub() F = New VelviZo.FormData With {.FormNo = No})
+        VelviZo.StudPath = Root : VelviZo.BelvarenPath = Root : VelviZo.GroupNo = 1
+        Answer(DialogResult.OK, Sub() F.Show())
+        Return F
+    End Function
+
+    Private Sub Invoke(ByVal O As Object, ByVal Name As String, ByVal ParamArray Args() As Object)
+        O.GetType().GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(O, Args)
+    End Sub
+
+    <Fact>
+    Public Sub MessagesAreSavedOnCloseAndShownAgain()
+        VelviZo.MessLoadF = False : VelviZo.NMess = 60
+        Dim F = DataWindow(4)
+        F.DataGridView1.CurrentCell = F.DataGridView1.Rows(1).Cells(0)
+        Invoke(F, "SetText", "")
+        F.Text1.Text = "よくできました,次も" : F.GetText()
+        F.Close()
+        VelviZo.MessLoadF = False : VelviZo.Mess(2) = ""
+        VelviZo.LoadMess()
+        Assert.Equal("よくできました,次も", VelviZo.Mess(2))
+    End Sub
+
+    <Fact>
+    Public Sub StudentDataInitialisedAndHistoryDeleted()
+        VelviZo.NStud = 2 : SetStudent(1, 5) : SetStudent(2, 9)
+        VelviZo.SaveStudName()
+        For I = 1 To 2
+            VelviZo.SaveStudPNo(I)
+            For Each N In {VelviZo.FNStudResult(I), VelviZo.FNStudPro(I)}
+                File.WriteAllText(Path.Combine(VelviZo.FnStudPath(), N), "0")
+            Next
+        Next
+        VelviZo.NStud = 100
+        Dim F = DataWindow(3)
+        VelviZo.FormDataA(3) = F
+        VelviZo.SetSelectCells(F.DataGridView1, 2, 1, 2, 1)
+        Dim Seen = Answer(DialogResult.Yes, Sub() Invoke(F.MdiParent, "MenuAnalyze_Click", New ToolStripMenuItem With {.Tag = 5}, EventArgs.Empty))
+        Assert.Contains(Seen, Function(S) S.Contains("1個のファイルを削除しました"))
+        Assert.True(File.Exists(Path.Combine(VelviZo.FnStudPath(), VelviZo.FNStudResult(1))))
+        Assert.False(File.Exists(Path.Combine(VelviZo.FnStudPath(), VelviZo.FNStudResult(2))))
+        Answer(DialogResult.OK, Sub() Invoke(F.MdiParent, "MenuFile_Click", New ToolStripMenuItem With {.Tag = 1}, EventArgs.Empty))
+        Assert.Equal({"Stud.nam"}, Directory.GetFiles(VelviZo.FnStudPath()).Select(Function(X) Path.GetFileName(X)).ToArray())
+        Assert.Equal({"101", "", "True"}, {CStr(F.DataGridView1.Rows(0).Cells(0).Value), CStr(F.DataGridView1.Rows(0).Cells(9).Value), CStr(VelviZo.ChangedStud(1))})
+        Answer(DialogResult.No, Sub() F.Close())
+    End Sub
+
+    <Fact>
+    Public Sub EnvironmentChangesTheFoldersKeptInDoriosDat()
+        VelviZo.BelvarenPath = Root : VelviZo.MR = 100
+        Dim F As New VelviZo.FormEnviron
+        F.Show()
+        F.txtStudPath.Text = Path.Combine(Root, "Stud") : F.txtRegion.Text = ""
+        F.btnOK.PerformClick()
+        Dim Main As New VelviZo.FormMain
+        Invoke(Main, "SaveDoriosE")
+        VelviZo.StudPath = "" : VelviZo.MR = 0
+        Invoke(Main, "LoadDoriosE")
+        Assert.Equal({Path.Combine(Root, "Stud"), "-1"}, {VelviZo.StudPath, CStr(VelviZo.MR)})
+    End Sub
+
+    <Fact>
+    Public Sub ProblemNumberIsInserted()
+        VelviZo.ProbPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Problem")
+        VelviZo.LoadChapName()
+        VelviZo.ChapNo = 10 : VelviZo.SecNo = 2 : VelviZo.SelectProNo = ""
+        Dim F As New VelviZo.FormSelectPro
+        F.Show()
+        Invoke(F, "ListSec_DoubleClick", F.ListSec, EventArgs.Empty)
+        Assert.Equal("C10,2", F.Text1.Text)
+        F.Close()
+    End Sub
+
     <Fact>
     Public Sub PasswordIsSetThenAsked()
         VelviZo.PassWord = "" : VelviZo.StudentNo = 0

@@ -218,6 +218,7 @@ Friend Class FormData
             ' The selection mode must be set before the grid handles the click. A click in the row
             ' header selects rows, and a click in the column header selects columns.
             If X < DataGridView1.RowHeadersWidth Then
+                If DataGridView1.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect Then DataGridView1.ClearSelection() 'Mono は切り替え後も列の選択を残す
                 DataGridView1.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
             Else
                 If Y < DataGridView1.ColumnHeadersHeight Then

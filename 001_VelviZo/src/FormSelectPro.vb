@@ -24,6 +24,7 @@ Friend Class FormSelectPro
 	Private Sub FormSelectPro_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         LoadForm(Me, Nothing)
         SetObject(Me.Font)
+        ListChap.ItemHeight = Font.Height : ListSec.ItemHeight = Font.Height 'Mono は設計時の 12 のままで行が重なる
         ' Redraws the preview when one was showing the last time the form was used.
         If DisplayProF Then DisplayPro1()
         Text1.Text = SelectProNo

@@ -222,6 +222,7 @@ Module VBAll
             .AllowUserToDeleteRows = False
             .AllowUserToResizeRows = False
             .EditMode = DataGridViewEditMode.EditProgrammatically '編集は重ねたテキストボックスで
+            .ReadOnly = True 'Mono は Ctrl+英数字でも自前の編集を始め、閉じる時に古い値を書き戻すため
         End With
         SetDGVFont(DGV)
     End Sub

@@ -1,11 +1,11 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FormDisp
 #Region "Windows フォーム デザイナによって生成されたコード "
-	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New(Optional ByVal MdiChild As Boolean = True)
 		MyBase.New()
 		'この呼び出しは Windows フォーム デザイナで必要です。
 		InitializeComponent()
-		Me.MdiParent = My.Forms.FormMain
+		If MdiChild Then Me.MdiParent = My.Forms.FormMain 'Mono: 一度 MDI 子にしたフォームはモーダルにできない
 		My.Forms.FormMain.Show()
 	End Sub
 	'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。

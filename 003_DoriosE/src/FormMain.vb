@@ -31,6 +31,8 @@ System.Windows.Forms.ToolStripMenuItem
             Me.Text = "ドリオス"
 
             LoadForm(Me, Nothing)
+            ' Mono maximizes only through a window manager, after Load: ArrangeForm needs the full area now.
+            If Me.WindowState = FormWindowState.Maximized Then Me.Bounds = Screen.PrimaryScreen.WorkingArea
 
             Me.Show()
 
@@ -39,7 +41,7 @@ System.Windows.Forms.ToolStripMenuItem
             ' All eight display forms are created here, although this form only uses indexes 1, 2,
             ' 3, 4, 6 and 7: problem, hint, solution, input example, example and usage help.
             For I = 0 To 7
-                frmDisplay(I) = New FormDisp
+                frmDisplay(I) = New FormDisp(I <> FPHS)
                 frmDisplay(I).FormNo = I
 
             Next I
@@ -99,6 +101,7 @@ System.Windows.Forms.ToolStripMenuItem
             SetInit()
 
             LoadDoriosE()
+            LoadPrintCond()
 
             HelpFile = Path.Combine(SysPath, "DoriosE.chm")
 
@@ -254,6 +257,7 @@ System.Windows.Forms.ToolStripMenuItem
     Private Sub FormMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         SaveForm(Me, Nothing)
+        SavePrintCond()
 
         Dim W As String
         W = EndWord

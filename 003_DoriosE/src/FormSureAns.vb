@@ -7,9 +7,6 @@ Partial Friend Class FormSureAns
         Dim S As String
         Dim B As Bitmap
 
-        '［×］で閉じたときはキャンセル
-        OkF = False
-
         '答えを数式画面に描く
         SetBelvarenScreen(&HFFFFFF)
         XB = 0
@@ -28,13 +25,8 @@ Partial Friend Class FormSureAns
         Picture1.Image = B
     End Sub
 
-    Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
-        OkF = True
-        Me.Close()
-    End Sub
-
-    Private Sub btnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCancel.Click
-        OkF = False
-        Me.Close()
+    '［OK］だけが送信。［キャンセル］・［×］は送らない
+    Private Sub FormSureAns_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        OkF = (Me.DialogResult = System.Windows.Forms.DialogResult.OK)
     End Sub
 End Class
