@@ -10,8 +10,7 @@ fi
 pgrep -x cupsd >/dev/null || cupsd
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E
 lpadmin -d PDF
-mkdir -p ~/.config/fontconfig
-cat > ~/.config/fontconfig/fonts.conf <<'CONF'
+cat > /etc/fonts/local.conf <<'CONF'
 <?xml version="1.0"?>
 <!DOCTYPE fontconfig SYSTEM "fonts.dtd">
 <fontconfig>

@@ -147,10 +147,11 @@ Public Class VelviZoTests
 
     <Fact>
     Public Sub ProblemNumberIsInserted()
+        Dim F As VelviZo.FormSelectPro = Nothing
+        Answer(DialogResult.OK, Sub() F = New VelviZo.FormSelectPro)
         VelviZo.ProbPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Problem")
         VelviZo.LoadChapName()
         VelviZo.ChapNo = 10 : VelviZo.SecNo = 2 : VelviZo.SelectProNo = ""
-        Dim F As New VelviZo.FormSelectPro
         F.Show()
         Invoke(F, "ListSec_DoubleClick", F.ListSec, EventArgs.Empty)
         Assert.Equal("C10,2", F.Text1.Text)
