@@ -77,10 +77,10 @@ Partial Module BelvarenSub
         Dim W, H As Integer
         With PrintDoc.DefaultPageSettings
             For Each P As System.Drawing.Printing.PaperSize In PrintDoc.PrinterSettings.PaperSizes
-                If P.PaperName = PaperKind Or P.PaperName = PaperKind & " (JIS)" Then .PaperSize = P
+                If P.PaperName = PaperKind Or P.PaperName = PaperKind & " (JIS)" Then .PaperSize = If(PaperLand, New System.Drawing.Printing.PaperSize(P.PaperName, P.Height, P.Width), P)
             Next
-            .Landscape = PaperLand
-            If PaperLand Then W = .PaperSize.Height : H = .PaperSize.Width Else W = .PaperSize.Width : H = .PaperSize.Height
+            '横置きは縦横を入れ替えた用紙にする (MonoではLandscapeだと2ページ目から縦に切られる)
+            W = .PaperSize.Width : H = .PaperSize.Height
         End With
         GM = Graphics.FromImage(BitMapA)
         GM.PageUnit = GraphicsUnit.Point
