@@ -180,6 +180,25 @@ Public Class DoriosETests
     End Sub
 
     <Fact>
+    Public Sub ChosenSectionIsMadeAndSet()
+        Dim Main = Setup()
+        For Each N In {"MenuEndPro", "MenuProNo"}    ' the menu lists FormMain_Load builds
+            Dim A = CType(GetType(FormMain).GetField(N, NP_).GetValue(Main), Array)
+            For I = 1 To 10 : A.SetValue(New ToolStripMenuItem, I) : Next
+        Next
+        ProbPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Problem")
+        LoadChapName() : ChapNo = 10
+        Dim F = Global.DoriosE.My.MyProject.Forms.FormSelectChapE
+        F.Show()
+        F.ListChap.SelectedIndex = 9 : F.ListSec.SelectedIndex = 5
+        Using Auto As New AutoAnswer
+            F.btnOK.PerformClick()
+        End Using
+        Assert.Equal(10, ChapNo) : Assert.Equal(6, SecNo)
+        Assert.False(PatErrorF) : Assert.Equal(1, M) : Assert.NotEqual("", Pro(1))
+    End Sub
+
+    <Fact>
     Public Sub QuestionIsSavedInTheReport()
         Setup()
         Directory.CreateDirectory(FnStudPath())

@@ -159,6 +159,29 @@ Public Class VelviZoTests
     End Sub
 
     <Fact>
+    Public Sub EditorIsRefusedInTheTrialElseStartedAndWaitedFor()
+        Dim Main As New VelviZo.FormMain
+        VelviZo.UsableA = False
+        Assert.Contains(Answer(DialogResult.OK, Sub() Invoke(Main, "MenuToolPro_Click", Main, EventArgs.Empty)), Function(M) M.Contains("体験版"))
+        VelviZo.UsableA = True                      ' behind the check
+        VelviZo.SysPath = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "bin"))
+        VelviZo.ProbPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Problem")
+        VelviZo.Chapter(5).Name = ""
+        Dim Killed As Boolean
+        Dim Closer As New Threading.Thread(Sub()
+                                               Threading.Thread.Sleep(3000)
+                                               For Each P In Diagnostics.Process.GetProcesses()
+                                                   If P.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & P.Id & "/cmdline").Contains("DoriosG.exe") Then Killed = True : P.Kill()
+                                               Next
+                                           End Sub)
+        Closer.Start()
+        Invoke(Main, "MenuToolPro_Click", Main, EventArgs.Empty)
+        Assert.True(Killed)                         ' returned only after the editor ended
+        Assert.Equal("整数のかけ算", VelviZo.Chapter(5).Name)
+        VelviZo.UsableA = False
+    End Sub
+
+    <Fact>
     Public Sub PasswordIsSetThenAsked()
         VelviZo.PassWord = "" : VelviZo.StudentNo = 0
         Dim S As New VelviZo.FormPassWordSet
