@@ -59,8 +59,8 @@ Public Class ScreenTests
     <Fact>
     Public Sub LongGridPrintSplitsIntoPages()
         Settings()
-        Dim F As New Form, G As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False}
-        F.Controls.Add(G) : F.Show()
+        Dim F As New FormView, G = F.DataGridView1                 ' the 学習状況 window's own grid
+        G.AllowUserToAddRows = False
         G.ColumnCount = 3
         Dim Pages = Function(Rows As Integer)
                         ' 学習状況の印刷 as pumPrint_Click and FormSetPaper's print button do it.

@@ -78,6 +78,9 @@ Public Class VelviZoTests
         Dim F As New VelviZo.FormView
         F.Show()
         Assert.Equal({"102", "103", "101"}, F.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToArray())
+        SetStudent(1, 12) : VelviZo.SaveStudPNo(1) : VelviZo.Student(1).Score = 5   ' a score written by the drill
+        Invoke(F, "Timer1_Tick", F, EventArgs.Empty)
+        Assert.Equal({"101", "102", "103"}, F.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToArray())
         F.Close()
     End Sub
 
@@ -129,6 +132,20 @@ Public Class VelviZoTests
         Assert.Equal({"Stud.nam"}, Directory.GetFiles(VelviZo.FnStudPath()).Select(Function(X) Path.GetFileName(X)).ToArray())
         Assert.Equal({"101", "", "True"}, {CStr(F.DataGridView1.Rows(0).Cells(0).Value), CStr(F.DataGridView1.Rows(0).Cells(9).Value), CStr(VelviZo.ChangedStud(1))})
         Answer(DialogResult.No, Sub() F.Close())
+    End Sub
+
+    <Fact>
+    Public Sub EndCancelledKeepsTheManagerElseSavesAndEnds()
+        VelviZo.NStud = 1 : SetStudent(1, 0) : VelviZo.SaveStudName()
+        Dim F = DataWindow(3)
+        VelviZo.FormDataA(3) = F
+        F.DataGridView1.Rows(0).Cells(2).Value = "C5,13" : F.SetDo(1, 1, 3, 1, 3, "", "C5,13")
+        Dim Main = F.MdiParent, PNo = Path.Combine(VelviZo.FnStudPath(), VelviZo.FNStudPNo(1))
+        VelviZo.LocalAppDataPath = Root                     ' VelviZo.dat, written at the end, stays beside the tests
+        Answer(DialogResult.Cancel, Sub() Invoke(Main, "MenuFile_Click", New ToolStripMenuItem With {.Tag = 9}, EventArgs.Empty))
+        Assert.False(Main.IsDisposed) : Assert.False(F.IsDisposed) : Assert.False(File.Exists(PNo))
+        Answer(DialogResult.Yes, Sub() Invoke(Main, "MenuFile_Click", New ToolStripMenuItem With {.Tag = 9}, EventArgs.Empty))
+        Assert.True(Main.IsDisposed) : Assert.True(File.Exists(PNo))
     End Sub
 
     <Fact>

@@ -137,7 +137,7 @@ Module BelvarenR
         Else
             MsgOkI("検索が終了しました。")
         End If
-        FormReplace.Close()
+        My.Application.OpenForms("FormReplace").Close() '表示中の検索・置換
     End Sub
     Private Sub ReplaceA(ByRef A As String, ByRef B As String)
         Dim LFWord As Integer, LRWord As Integer, I As Integer

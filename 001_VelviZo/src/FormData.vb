@@ -138,6 +138,7 @@ Friend Class FormData
     End Sub
 
     Private Sub FormData_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not LoadF Then Exit Sub 'Mono は一度も表示されなかった子フォームにも FormClosing を送る
         With eventArgs
             Dim Name1 As String = "FormDataA" & Mid(Str(FormNo), 2)
             ' Commit the open cell edit first, then copy the grid back, so WriteF reflects the
@@ -237,10 +238,17 @@ Friend Class FormData
                     ' cell is there, and then no menu is shown.
                     SetCellPos(DataGridView1, X, Y)
                     If OkF = False Then Exit Sub
-                    Activate()
-                    DataGridView1.Select()
-                    FormMain.SetPopUpMenuEdit()
-                    FormMain.ContextMenuStrip1.Show(DataGridView1, New Point(.X, .Y))
+                    ' Mono clears the selection in Activate (Leave) and again after this handler,
+                    ' so the menu is shown afterwards with the selection put back.
+                    Dim Sel(DataGridView1.SelectedCells.Count - 1) As DataGridViewCell
+                    DataGridView1.SelectedCells.CopyTo(Sel, 0)
+                    BeginInvoke(Sub()
+                                    Activate()
+                                    DataGridView1.Select()
+                                    For Each C As DataGridViewCell In Sel : C.Selected = True : Next
+                                    FormMain.SetPopUpMenuEdit()
+                                    FormMain.ContextMenuStrip1.Show(DataGridView1, New Point(X, Y))
+                                End Sub)
             End Select
 
         End With

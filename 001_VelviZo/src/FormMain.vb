@@ -357,7 +357,6 @@ Friend Class FormMain
 
                 Case 9
                     Me.Close()
-                    End
 
             End Select
         Catch ex As Exception
@@ -374,7 +373,7 @@ Friend Class FormMain
                 FD.MenuPrintDo()
 
             Case 3
-                FormView.MenuPrintDo()
+                CType(ActiveDGV.FindForm(), FormView).MenuPrintDo() '表示中の学習状況
 
         End Select
 

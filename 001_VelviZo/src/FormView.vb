@@ -115,9 +115,16 @@ Friend Class FormView
             Case System.Windows.Forms.MouseButtons.Right
                 VBAll.SetCellPos(DataGridView1, X, Y)
                 If OkF = False Then Exit Sub
-                Activate()
-                DataGridView1.Select()
-                ContextMenuStrip1.Show(DataGridView1, New Point(eventArgs.X, eventArgs.Y))
+                ' Mono clears the selection after this handler, so the menu is shown afterwards
+                ' with the selection put back.
+                Dim Sel(DataGridView1.SelectedCells.Count - 1) As DataGridViewCell
+                DataGridView1.SelectedCells.CopyTo(Sel, 0)
+                BeginInvoke(Sub()
+                                Activate()
+                                DataGridView1.Select()
+                                For Each C As DataGridViewCell In Sel : C.Selected = True : Next
+                                ContextMenuStrip1.Show(DataGridView1, New Point(X, Y))
+                            End Sub)
         End Select
     End Sub
 
@@ -182,6 +189,7 @@ Friend Class FormView
 
     'タイマーが切れた時
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        SetData()
     End Sub
 
     '一覧の設定

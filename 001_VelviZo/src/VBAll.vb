@@ -229,6 +229,8 @@ Module VBAll
 
     Public Sub SetDGVFont(ByVal DGV As DataGridView)
         DGV.Font = New Font(ScreenFontName, ScreenFontSize)
+        'Mono は Font を既にあるセルスタイルに伝えない
+        DGV.DefaultCellStyle.Font = DGV.Font : DGV.RowHeadersDefaultCellStyle.Font = DGV.Font
         DGV.RowTemplate.Height = DGV.Font.Height + 6
         For Each R As DataGridViewRow In DGV.Rows
             R.Height = DGV.RowTemplate.Height
