@@ -751,7 +751,11 @@ System.Windows.Forms.ToolStripMenuItem
                     Dlg = New FormQuestion
                     Dlg.ShowDialog()
                 Case 3
-                    System.Diagnostics.Process.Start("http://www.drill-maker.example/")
+                    If Type.GetType("Mono.Runtime") Is Nothing Then
+                        System.Diagnostics.Process.Start("http://www.drill-maker.example/")
+                    Else 'Mono の ShellExecute は xdg-open を見つけても起動しない
+                        System.Diagnostics.Process.Start("xdg-open", "http://www.drill-maker.example/")
+                    End If
                 Case 5
                     MsgBox("ドリオス Ver " & My.Application.Info.Version.ToString & " です。" _
                         & vbCrLf, , "ドリオス")
