@@ -745,6 +745,7 @@ System.Windows.Forms.ToolStripMenuItem
                 Case 1
                     DisplayHelp()
 
+                    frmDisplay(7).SendToBack() 'Mono: 隠した MDI 子は再表示で前に出ず Activate も上げないので、後ろへ回してから上げる
                     frmDisplay(7).Activate()
                 Case 2
                     Dim Dlg As FormQuestion
