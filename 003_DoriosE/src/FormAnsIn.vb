@@ -85,12 +85,16 @@ Friend Class FormAnsIn
         End If
     End Sub
 	
+	'Mono: FormClosed の前に MDI 親から外され、既定のフォントに合わせて縮められるので、ここで残す
+	Private Sub FormAnsIn_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Call SaveForm(Me)
+	End Sub
+
 	Private Sub FormAnsIn_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Student(StudentNo).ProF = 1 Then
             SavePro()
             SaveResult(1)
         End If
-        Call SaveForm(Me)
 	End Sub
 	
 	Private Sub FormAnsIn_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
