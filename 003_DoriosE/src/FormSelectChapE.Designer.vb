@@ -51,7 +51,6 @@ Partial Class FormSelectChapE
         'ListChap
         '
         Me.ListChap.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ListChap.ItemHeight = 12
         Me.ListChap.Location = New System.Drawing.Point(0, 0)
         Me.ListChap.Name = "ListChap"
         Me.ListChap.Size = New System.Drawing.Size(220, 380)
@@ -60,7 +59,6 @@ Partial Class FormSelectChapE
         'ListSec
         '
         Me.ListSec.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ListSec.ItemHeight = 12
         Me.ListSec.Location = New System.Drawing.Point(0, 0)
         Me.ListSec.Name = "ListSec"
         Me.ListSec.Size = New System.Drawing.Size(256, 380)

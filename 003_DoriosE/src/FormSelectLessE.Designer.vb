@@ -28,7 +28,6 @@ Partial Class FormSelectLessE
         'ListLess
         '
         Me.ListLess.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ListLess.ItemHeight = 12
         Me.ListLess.Location = New System.Drawing.Point(0, 0)
         Me.ListLess.Name = "ListLess"
         Me.ListLess.Size = New System.Drawing.Size(260, 300)
