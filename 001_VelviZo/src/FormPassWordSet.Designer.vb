@@ -94,6 +94,7 @@ Partial Class FormPassWordSet
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.AutoSize = True
 		Me.ClientSize = New System.Drawing.Size(330, 140)
 		Me.Controls.Add(Me.lblPassWord)
 		Me.Controls.Add(Me.txtPassWord)
