@@ -7,6 +7,7 @@ Friend Class Form1
 		
 		txtFolderA.Text = My.Application.Info.DirectoryPath
 		txtFolderB.Text = "（学習者のパソコンからもアクセスできるフォルダーを指定してください。）"
+		Call Form1_Resize(Me, New System.EventArgs()) 'Mono: Resize はフォントに合わせた拡大の途中で走るので、拡大後に並べ直す
 		
 	End Sub
 	
