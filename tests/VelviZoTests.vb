@@ -82,6 +82,9 @@ Public Class VelviZoTests
         Invoke(F, "Timer1_Tick", F, EventArgs.Empty)
         Assert.Equal({"101", "102", "103"}, F.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToArray())
         F.Close()
+        VelviZo.Student(1).Score = 7                                                 ' an edit in 生徒データ after closing
+        Invoke(F, "Timer1_Tick", F, EventArgs.Empty)
+        Assert.Equal(7, VelviZo.Student(1).Score)
     End Sub
 
     ' A data window makes FormMain (its MDI parent) show; its Load reads the folders beside the tests.

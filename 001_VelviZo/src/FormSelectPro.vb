@@ -22,8 +22,8 @@ Friend Class FormSelectPro
 	''' </summary>
 	Dim Graphics1 As Graphics = Graphics.FromImage(Bitmap1)
 	Private Sub FormSelectPro_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        SetObject(Me.Font) 'フォントを替えるとフォームが拡大されるので、置き場所はその後で読む
         LoadForm(Me, Nothing)
-        SetObject(Me.Font)
         ListChap.ItemHeight = Font.Height : ListSec.ItemHeight = Font.Height 'Mono は設計時の 12 のままで行が重なる
         ' Redraws the preview when one was showing the last time the form was used.
         If DisplayProF Then DisplayPro1()
@@ -36,6 +36,7 @@ Friend Class FormSelectPro
         LoadF = True
     End Sub
 	Private Sub FormSelectPro_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+		If Not LoadF Then Exit Sub 'Mono は一度も表示されなかった子フォームにも FormClosing を送る
 		SelectProNo = Text1.Text
 		SaveForm(Me, Nothing)
 		' The three splitter distances are saved under the form's name.

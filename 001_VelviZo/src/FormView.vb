@@ -189,7 +189,9 @@ Friend Class FormView
 
     'タイマーが切れた時
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        SetData()
+        ' The designer's timer ticks from the start and goes on after ShowDialog's window is closed,
+        ' so only a loaded window that is open refreshes.
+        If LoadF Then SetData()
     End Sub
 
     '一覧の設定

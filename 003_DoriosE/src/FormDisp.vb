@@ -294,6 +294,7 @@ Friend Class FormDisp
     End Sub
 
     Private Sub FormDisp_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not LoadF Then Exit Sub 'Mono は一度も表示されなかった子フォームにも FormClosing を送る
         If FormNo = 5 Then
             Exit Sub 'データ分析ウィンドウはフォームを閉じない
         End If

@@ -41,12 +41,12 @@ Partial Friend Class FormDispCond
             '閉じられると、フラグを降ろして、メニュー表示を修正(Form1)
             BelvarenE.DispCondF = False
         End If
+        'Mono: FormClosed の前に MDI 親から外され、既定のフォントに合わせて縮められるので、ここで残す
+        Call SaveForm(Me, Nothing)
     End Sub
     '*unloadイベント<<
 
     Private Sub FormDispCond_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        'フォームの最小サイズを設定する
-        Call SaveForm(Me, Nothing)
         LoadF = False
     End Sub
 
