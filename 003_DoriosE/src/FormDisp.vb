@@ -310,6 +310,10 @@ Friend Class FormDisp
         VBAll.SaveForm(Me, "frmDisplay" & Mid(Str(FormNo), 2))
     End Sub
 
+    Private Sub FormDisp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.TextChanged
+        Me.FormBorderStyle = Me.FormBorderStyle 'Mono は MDI 子フォームの見出しを、Text が変わっても枠を設定し直すまで描き直さない
+    End Sub
+
     Private Sub FormDisp_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         LoadF = False
     End Sub

@@ -36,6 +36,7 @@ Partial Friend Class FormDispCond
     'フォームの：終了ボタンを押したときの処理
     '*unloadイベント>>
     Private Sub FormDispCond_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not LoadF Then Exit Sub 'Mono は一度も表示されなかった子フォームにも FormClosing を送る
         ' Only a close by the user clears DispCondF; closes for other reasons leave it set.
         If eventArgs.CloseReason = CloseReason.UserClosing Then
             '閉じられると、フラグを降ろして、メニュー表示を修正(Form1)
