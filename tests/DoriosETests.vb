@@ -65,6 +65,9 @@ Public Class DoriosETests
         Answer(A, "4")
         Assert.False(AnsF(1)) : Assert.Equal(1, AnsN(1)) : Assert.Equal(-10, Student(1).Score)
         Assert.Equal(1, M) : Assert.Equal("1[×]：4", StdAns(1))
+        MP = 99                                     ' a hundred answers judged with the log off (MR 0)
+        Answer(A, "4") : Answer(A, "4")
+        Assert.Equal(1, MP)
     End Sub
 
     <Fact>
@@ -142,6 +145,39 @@ Public Class DoriosETests
         Assert.StartsWith("0,", S)
         Assert.DoesNotContain("節01", S)
         Assert.Contains("節10", S) : Assert.Contains("最新", S)
+        For I = 1 To 5                              ' no set ended past the halfway line: kept whole
+            SecName = "次" & I : SaveResultPro.Invoke(Nothing, Nothing)
+        Next
+        S = File.ReadAllText(F)
+        Assert.Contains("最新", S) : Assert.Contains("次5", S)
+    End Sub
+
+    <Fact>
+    Public Sub LongHelpIsShownAndScrollsToItsEnds()
+        Setup()
+        File.WriteAllLines(Path.Combine(BelvarenPath, "HelpE.txt"), Enumerable.Range(1, 120).Select(Function(I) "行" & I & StrDup(60, "あ")))
+        DisplayHelp()
+        Dim D = frmDisplay(FHelp)
+        For I = 1 To 300
+            For Each K In {39, 40}                  ' right and down arrows
+                GetType(FormDisp).GetMethod("Picture1_KeyDown", NP_).Invoke(D, {K, 0})
+            Next
+        Next
+        Assert.True(D.VScroll1.Value > 0 And D.VScroll1.Value <= D.VScroll1.Maximum - D.VScroll1.LargeChange + 1)
+        Assert.True(D.HScroll1.Value <= D.HScroll1.Maximum - D.HScroll1.LargeChange + 1)
+        D.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EndCancelledKeepsTheDrill()
+        Dim Main = Setup()
+        Main.Show()
+        Using Auto As New AutoAnswer(DialogResult.Cancel)
+            GetType(FormMain).GetMethod("MenuFile_Click", NP_).Invoke(Main, {New ToolStripMenuItem With {.Tag = 6}, EventArgs.Empty})
+            Assert.Contains("ドリオスを終了します。", String.Join("|", Auto.Seen))
+        End Using
+        Assert.False(Main.IsDisposed)
+        Main.Hide()
     End Sub
 
     <Fact>

@@ -82,6 +82,10 @@ Public Class VelviZoTests
         Invoke(F, "Timer1_Tick", F, EventArgs.Empty)
         Assert.Equal({"101", "102", "103"}, F.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(0).Value)).ToArray())
         F.Close()
+        Dim C As New VelviZo.FormViewCond                                           ' 表示条件: an interval typed as "9e9"
+        C.Show() : C.TextBox1.Text = "9e9"
+        Invoke(C, "Text1_Leave", C.TextBox1, EventArgs.Empty) : C.btnOK.PerformClick()
+        Assert.Equal(999, VelviZo.ViewInterval)
         VelviZo.Student(1).Score = 7                                                 ' an edit in 生徒データ after closing
         Invoke(F, "Timer1_Tick", F, EventArgs.Empty)
         Assert.Equal(7, VelviZo.Student(1).Score)
@@ -111,6 +115,20 @@ Public Class VelviZoTests
         VelviZo.MessLoadF = False : VelviZo.Mess(2) = ""
         VelviZo.LoadMess()
         Assert.Equal("よくできました,次も", VelviZo.Mess(2))
+    End Sub
+
+    <Fact>
+    Public Sub SearchEndsAfterAHitInTheLastRow()
+        VelviZo.MessLoadF = False : VelviZo.NMess = 60
+        Dim F = DataWindow(4)
+        VelviZo.FormDataA(4) = F : VelviZo.ReplaceF = False
+        F.DataGridView1.Rows(59).Cells(0).Value = "がんばろう"
+        Dim R As New VelviZo.FormReplace With {.FormNo = 4}
+        R.Show() : R.txtSearchWord.Text = "がんば"
+        R.btnNext.PerformClick()
+        Assert.Equal(59, F.DataGridView1.CurrentCell.RowIndex)
+        Assert.Contains(Answer(DialogResult.OK, Sub() R.btnNext.PerformClick()), Function(S) S.Contains("検索が終了しました"))
+        F.Close()
     End Sub
 
     <Fact>
@@ -175,6 +193,19 @@ Public Class VelviZoTests
         F.Show()
         Invoke(F, "ListSec_DoubleClick", F.ListSec, EventArgs.Empty)
         Assert.Equal("C10,2", F.Text1.Text)
+        ' Its preview in a small window: the keys stop at the bars' ends, and a narrower preview puts
+        ' the hidden bar back at 0.
+        VelviZo.DisplayWidth = 200 : VelviZo.DisplayHeight = 100 : VelviZo.DisplayFontName = "ＭＳ ゴシック" : VelviZo.DisplayFontSize = 11
+        F.Size = New Drawing.Size(600, 250)
+        Invoke(F, "ListSec_KeyDown", F.ListSec, New KeyEventArgs(Keys.Return))
+        For Each K In {Keys.Down, Keys.Right}
+            For I = 1 To 200 : Invoke(F, "Picture1_PreviewKeyDown", F.Picture1, New PreviewKeyDownEventArgs(K)) : Next
+        Next
+        Assert.True(F.HScroll1.Value > 0 And F.HScroll1.Value <= F.HScroll1.Maximum - F.HScroll1.LargeChange + 1)
+        Assert.True(F.VScroll1.Value > 0 And F.VScroll1.Value <= F.VScroll1.Maximum - F.VScroll1.LargeChange + 1)
+        VelviZo.DisplayWidth = 40
+        Invoke(F, "ListSec_KeyDown", F.ListSec, New KeyEventArgs(Keys.Return))
+        Assert.Equal(0, F.HScroll1.Value)
         F.Close()
     End Sub
 

@@ -413,6 +413,7 @@ Err:
                 srClose()
                 OkF = True
             Case 2
+                srClose()
                 ErrorLoadFile(FilePath)
                 OkF = False
         End Select
@@ -461,6 +462,7 @@ Errs:   ErrorSaveFile(FilePath)
         OkF = True
         Exit Sub
 Errs:
+        srClose()
         ErrorLoadFile(FilePath)
         OkF = False
     End Sub
@@ -529,6 +531,7 @@ Errs:
         OkF = True
         Exit Sub
 Errs:
+        srClose()
         ErrorLoadFile(FilePath)
         OkF = False
     End Sub
@@ -612,6 +615,7 @@ Errs:
         Exit Function
 
 Err:
+        srClose()
         ErrorLoadFile(FilePath)
         LoadResult = Result
         OkF = False

@@ -86,7 +86,7 @@ Module BelvarenR
                 I = I1
             End If
             J = J1
-            Do
+            Do While I <= I2
                 Do
                     A = .Rows(I - 1).Cells(J - 1).Value
                     If InStr(A, FWord) > 0 Then

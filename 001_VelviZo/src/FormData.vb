@@ -97,7 +97,9 @@ Friend Class FormData
         With DataGridView1
             ' Measuring "AA" minus "A" cancels the padding MeasureString adds, which leaves the
             ' advance of one character. All width settings below are multiples of it.
-            CharWidth = CInt(CreateGraphics.MeasureString("AA", .Font).Width - CreateGraphics.MeasureString("A", .Font).Width)
+            Using G As Graphics = CreateGraphics()
+                CharWidth = CInt(G.MeasureString("AA", .Font).Width - G.MeasureString("A", .Font).Width)
+            End Using
             .RowCount = MMax
             .ColumnCount = JN
             .TopLeftHeaderCell.Value = "NO"

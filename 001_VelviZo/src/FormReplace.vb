@@ -65,6 +65,7 @@ Friend Class FormReplace
         ' Editing either word disables Replace, so a replace cannot act on a match found for other
         ' text. A new search is needed first.
         btnReplace.Enabled = False
+        ChangeF = True
     End Sub
     Private Sub btnNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnNext.Click
         GetData()

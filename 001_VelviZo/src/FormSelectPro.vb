@@ -182,6 +182,7 @@ Friend Class FormSelectPro
 			PictureHeight = HeightView
 			Picture1.Height = PictureHeight
 			ClientHeight = Picture1.ClientRectangle.Height
+			HScroll1.Value = 0
 			HScroll1.Visible = False
 		End If
 		OutHeight = Bitmap1.Height - ClientHeight
@@ -190,6 +191,7 @@ Friend Class FormSelectPro
 			PictureWidth = WidthView
 			Picture1.Width = PictureWidth
 			ClientWidth = Picture1.ClientRectangle.Width
+			VScroll1.Value = 0
 			VScroll1.Visible = False
 		End If
 		If OutWidth > 0 Then
@@ -279,7 +281,7 @@ Friend Class FormSelectPro
             e.IsInputKey = True
         Case Keys.Down
             Sn = VScroll1.Value + VScroll1.SmallChange
-            If Sn > OutHeight Then Sn = OutHeight
+            If Sn > OutHeight / ScrollY Then Sn = OutHeight / ScrollY
             VScroll1.Value = Sn
             e.IsInputKey = True
         Case Keys.Left
@@ -289,7 +291,7 @@ Friend Class FormSelectPro
             e.IsInputKey = True
         Case Keys.Right
             Sn = HScroll1.Value + HScroll1.SmallChange
-            If Sn > OutWidth Then Sn = OutWidth
+            If Sn > OutWidth / ScrollX Then Sn = OutWidth / ScrollX
             HScroll1.Value = Sn
             e.IsInputKey = True
         Case Keys.Escape, Keys.Enter
@@ -319,6 +321,7 @@ Friend Class FormSelectPro
         SY = UsedY + GetEndMargin()
         ' The bitmap is sized to the area used by the printed content plus the right margin and
         ' end margin.
+        Graphics1.Dispose()
         Bitmap1 = New Bitmap(SX, SY)
         Graphics1 = Graphics.FromImage(Bitmap1)
         Graphics1.DrawImage(BitMapA, 0, 0)

@@ -40,7 +40,9 @@ Friend Class FormView
         With DataGridView1
             ' The width of "AA" minus the width of "A" cancels MeasureString's padding. If they
             ' measure 17 and 10, CharWidth is 7.
-            CharWidth = CInt(Me.CreateGraphics.MeasureString("AA", DataGridView1.Font).Width - Me.CreateGraphics.MeasureString("A", DataGridView1.Font).Width) 'フォントの設定
+            Using G As Graphics = Me.CreateGraphics
+                CharWidth = CInt(G.MeasureString("AA", DataGridView1.Font).Width - G.MeasureString("A", DataGridView1.Font).Width) 'フォントの設定
+            End Using
             '行数の設定
             .RowCount = NStud
             '列数の設定
@@ -332,7 +334,9 @@ Friend Class FormView
         VBAll.GetSelectRows(ActiveDGV, SR, ER)
 
         With ActiveDGV
-            XW = Me.CreateGraphics.MeasureString("AA", ActiveDGV.Font).Width - Me.CreateGraphics.MeasureString("A", ActiveDGV.Font).Width  '1文字の平均幅 					
+            Using G As Graphics = Me.CreateGraphics
+                XW = G.MeasureString("AA", ActiveDGV.Font).Width - G.MeasureString("A", ActiveDGV.Font).Width  '1文字の平均幅 					
+            End Using
             NC = .Columns.Count            '列数
 
             'セル幅の設定

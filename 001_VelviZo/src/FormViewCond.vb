@@ -144,9 +144,9 @@ Friend Class FormViewCond
 		
 		Text = TextBox1.Text
 		' Empty, zero or non-numeric text becomes 1. Val reads leading digits, so "12s" gives 12,
-		' and MaxLength 3 caps the value at 999.
+		' and an exponent such as "9e9" is capped at 999, as MaxLength 3 caps plain digits.
 		If Text > "" Then
-			NewValue = CInt(Val(Text))
+			NewValue = CInt(Math.Min(Val(Text), 999))
 		Else
 			NewValue = -1
 		End If

@@ -858,6 +858,7 @@ Module BelvarenE
             Call srClose()
             OkF = True
         Catch
+            Call srClose()
             Call ErrorLoadFile(InFile)
             OkF = False
         End Try
@@ -893,11 +894,12 @@ Module BelvarenE
                 FileInfoX = New FileInfo(RFile)
                 ' MR is the size limit in thousands of bytes. With MR = 50, a 60000-byte file
                 ' gives 60 > 50, so the file is closed, cut to its later half and reopened. This
-                ' repeats until the file fits.
+                ' repeats until the file fits, or until a cut leaves the same length.
                 If FileInfoX.Length / 1000 <= MR Then Exit While
 
                 Call swClose()
                 Call RefreshResultFile(RFile)
+                If New FileInfo(RFile).Length = FileInfoX.Length Then Call swOpen(RFile, True) : Exit While
 
             End While
 
@@ -980,7 +982,7 @@ Module BelvarenE
                     Next
                 ' Records before the first kind 2 record past the halfway line are dropped.
                 ' Everything after its marker is copied to the temporary file, which then replaces
-                ' the original.
+                ' the original. With no such record the file is kept as it is.
                 Case 2
                     If LineNo > M1 Then
                         Call swOpen(F2, False)
@@ -994,6 +996,7 @@ Module BelvarenE
             End Select
         End While
         Call srClose()
+        If Not File.Exists(F2) Then Exit Sub
         My.Computer.FileSystem.DeleteFile(F)
         My.Computer.FileSystem.RenameFile(F2, Path.GetFileName(F))
     End Sub

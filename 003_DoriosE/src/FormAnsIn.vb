@@ -40,7 +40,9 @@ Friend Class FormAnsIn
         End With
         ' The difference of two measurements removes the padding MeasureString adds and leaves the
         ' width of one character.
-        ChrWidth = CreateGraphics.MeasureString("AA", Font).Width - CreateGraphics.MeasureString("A", Font).Width
+        Using G As Graphics = CreateGraphics()
+            ChrWidth = G.MeasureString("AA", Font).Width - G.MeasureString("A", Font).Width
+        End Using
 		ChrHeight = Font.Height * 1.2
 		X = Button1.Left : Y = Button1.Top
 		For I = 1 To 12
@@ -560,8 +562,8 @@ Friend Class FormAnsIn
 		Dim N As Integer
 		Dim FileN As String
 		FileN = System.IO.Path.Combine(FnStudPath(), FNStudResult(StudentNo))
-		' Nothing is written when MR is 0.
-		If MR = 0 Then Exit Sub
+		' Nothing is written when MR is 0, and the buffer is emptied all the same.
+		If MR = 0 Then MP = 0 : Exit Sub
 		Try
 			Call swOpen(FileN, True)
 			' The layout is 1, the count, then per record the question number, attempts, right
@@ -580,6 +582,7 @@ Friend Class FormAnsIn
             Call swClose()
         Catch
             Call swClose()
+            Call ErrorSaveFile(FileN)
         End Try
         MP = 0
     End Sub

@@ -62,7 +62,8 @@ Friend Class FormDisp
         OverF = False
         Do
             ' Each "$" starts a new line. Lines are appended to those already stored until
-            ' ClearRank resets LineN, and LineN must stay within ML.
+            ' ClearRank resets LineN. Lines past ML - 1 are dropped, as DisplayLine reads the
+            ' rank of the line after each.
             P = InStr(W, "$")
             If P > 0 Then
                 Wa = Microsoft.VisualBasic.Left(W, P - 1)
@@ -71,6 +72,7 @@ Friend Class FormDisp
                 Wa = W
                 OverF = True
             End If
+            If LineN = ML - 1 Then Exit Do
             LineN = LineN + 1
             ' A ";N" prefix with a digit 1 to 9 sets the rank, and one space after the digit is
             ' dropped. Other lines keep the rank 0 that ClearRank set. Only rank 0 lines are
@@ -142,6 +144,7 @@ Friend Class FormDisp
                 End If
             End If
         Next
+        PenF.Dispose()
     End Sub
 
     'ピクチャボックスをクリアーする
@@ -182,6 +185,7 @@ Friend Class FormDisp
         ' scroll bars for the new size.
         Bitmap1 = New Bitmap(NW, NH)
 
+        Graphics1.Dispose()
         Graphics1 = Graphics.FromImage(Bitmap1)
 
         '表示内容をブラシコピー
@@ -242,6 +246,7 @@ Friend Class FormDisp
             WH = Me.ClientRectangle.Height
             Picture1.Height = WH
             CH = Picture1.ClientRectangle.Height
+            HScroll1.Value = 0
             HScroll1.Visible = False
         End If
 
@@ -251,6 +256,7 @@ Friend Class FormDisp
             WW = Me.ClientRectangle.Width
             Picture1.Width = WW
             CW = Picture1.ClientRectangle.Width
+            VScroll1.Value = 0
             VScroll1.Visible = False
         End If
 
@@ -560,8 +566,8 @@ Friend Class FormDisp
                 HScroll1.Value = X
             Case 39 '右矢印
                 X = HScroll1.Value + HScroll1.SmallChange
-                If X > OutWidth Then
-                    X = OutWidth
+                If X > OutWidth / ScrollX Then
+                    X = OutWidth / ScrollX
                 End If
                 HScroll1.Value = X
             Case 38 '上矢印
@@ -572,8 +578,8 @@ Friend Class FormDisp
                 VScroll1.Value = Y
             Case 40 '下矢印
                 Y = VScroll1.Value + VScroll1.SmallChange
-                If Y > OutHeight Then
-                    Y = OutHeight
+                If Y > OutHeight / ScrollY Then
+                    Y = OutHeight / ScrollY
                 End If
                 VScroll1.Value = Y
         End Select

@@ -437,7 +437,7 @@ System.Windows.Forms.ToolStripMenuItem
                     Dlg.ShowDialog()
                 Case 6
                     Me.Close()
-                    End
+                    If Me.IsDisposed Then End
             End Select
 
         Catch ex As Exception
