@@ -1,9 +1,9 @@
 Public Class SetFilesTests
     Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "SetFilesTests" & Guid.NewGuid().ToString("N"))
 
-    Private Function ClickOK(ByVal Sorce As String, ByVal DesPath As String) As List(Of String)
+    Private Function ClickOK(ByVal SourcePath As String, ByVal DesPath As String) As List(Of String)
         Dim F As New SetFiles.Form1
-        F.txtFolderA.Text = Sorce
+        F.txtFolderA.Text = SourcePath
         F.txtFolderB.Text = DesPath
         Using A As New AutoAnswer
             GetType(SetFiles.Form1).GetMethod("btnOK_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F, EventArgs.Empty})
@@ -13,12 +13,12 @@ Public Class SetFilesTests
 
     <Fact>
     Public Sub OKCopiesDoriosMakesShortcutsAndStoresPaths()
-        Dim Sorce = Path.Combine(Root, "src"), DesPath = Path.Combine(Root, "dest")
-        Directory.CreateDirectory(Path.Combine(Sorce, "Dorios", "Problem"))
-        File.WriteAllText(Path.Combine(Sorce, "Dorios", "DoriosE.exe"), "")
+        Dim SourcePath = Path.Combine(Root, "src"), DesPath = Path.Combine(Root, "dest")
+        Directory.CreateDirectory(Path.Combine(SourcePath, "Dorios", "Problem"))
+        File.WriteAllText(Path.Combine(SourcePath, "Dorios", "DoriosE.exe"), "")
         Directory.CreateDirectory(DesPath)
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Path.Combine(Root, "Desktop"))
-        Dim Seen = ClickOK(Sorce, DesPath)
+        Dim Seen = ClickOK(SourcePath, DesPath)
         Dim Dorios = Path.Combine(DesPath, "Dorios")
         Assert.Contains(Seen, Function(S) S.Contains("正常に終了"))
         Assert.True(File.Exists(Path.Combine(Dorios, "DoriosE.exe")))

@@ -33,26 +33,26 @@ Friend Class Form1
 	
 	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
 		Dim DesPath As String
-        Dim databa As String
+        Dim DesDorios As String
 
-        Dim Sorce As String
-		Dim Doria As String
-        Dim Probl As String
+        Dim SourcePath As String
+		Dim SourceDorios As String
+        Dim ProbPath As String
         Dim BelvarenPath As String
         Dim MsgStr As String
 
-        Sorce = txtFolderA.Text
+        SourcePath = txtFolderA.Text
 		DesPath = txtFolderB.Text
 
 		' 複写元フォルダーの存在を確認する
-		If (My.Computer.FileSystem.DirectoryExists(Sorce) = False) Then
-			MsgBox("複写元フォルダー " & Sorce & " が存在しません。" & vbCrLf & "複写元フォルダーを正しく設定してください。")
+		If (My.Computer.FileSystem.DirectoryExists(SourcePath) = False) Then
+			MsgBox("複写元フォルダー " & SourcePath & " が存在しません。" & vbCrLf & "複写元フォルダーを正しく設定してください。")
 			txtFolderA.Select()
 			Exit Sub
 		End If
 		' 複写元フォルダー内に  Dorios フォルダーが存在するか確認する
-		Doria = System.IO.Path.Combine(Sorce, "Dorios")
-		If (My.Computer.FileSystem.DirectoryExists(Doria) = False) Then
+		SourceDorios = System.IO.Path.Combine(SourcePath, "Dorios")
+		If (My.Computer.FileSystem.DirectoryExists(SourceDorios) = False) Then
 			MsgBox("複写元フォルダー内に Dorios フォルダーが存在しません。" & vbCrLf & "複写元を正しく設定してください。")
 			txtFolderA.Select()
 			Exit Sub
@@ -64,40 +64,40 @@ Friend Class Form1
 			Exit Sub
 		End If
 		' もし  Belvaren フォルダーと同じフォルダーがもう存在してもそのまま複写する
-		databa = System.IO.Path.Combine(DesPath, "Dorios")
+		DesDorios = System.IO.Path.Combine(DesPath, "Dorios")
         ' With AllDialogs, the shell shows its own progress and conflict dialogs. Cancelling
         ' raises OperationCanceledException, which is caught below.
         Try
             ' 複写する
-            My.Computer.FileSystem.CopyDirectory(Doria, databa, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+            My.Computer.FileSystem.CopyDirectory(SourceDorios, DesDorios, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             ' ショートカットを作る
             Try
                 ' A failed shortcut is ignored, so the paths are still saved once the copy has
                 ' succeeded.
-                MakeShortcut(databa)
+                MakeShortcut(DesDorios)
 
             Catch ex As Exception
             End Try
 
-            BelvarenPath = databa
-            Probl = System.IO.Path.Combine(databa, "Problem")
+            BelvarenPath = DesDorios
+            ProbPath = System.IO.Path.Combine(DesDorios, "Problem")
             ' SaveSetting writes per-user values to the registry. ProbPath points to the Problem
             ' subfolder even if the copy has no such folder.
             SaveSetting("ZalvoLix", "Dorios5", "BelvarenPath", BelvarenPath)
-            SaveSetting("ZalvoLix", "Dorios5", "ProbPath", Probl)
+            SaveSetting("ZalvoLix", "Dorios5", "ProbPath", ProbPath)
             ' レジストリーの設定が完了したことを表示する
             Dim Str1, Str2 As String
             Str1 = GetSetting("ZalvoLix", "Dorios5", "BelvarenPath")
             Str2 = GetSetting("ZalvoLix", "Dorios5", "ProbPath")
             ' The success message shows only when both values read back match. Either way the form
             ' then closes.
-            If BelvarenPath = Str1 And Probl = Str2 Then
+            If BelvarenPath = Str1 And ProbPath = Str2 Then
                 MsgBox("ファイルのセットアップは正常に終了しました。")
             End If
-		Catch d As OperationCanceledException
+		Catch ex As OperationCanceledException
 			MsgBox("ファイルのセットアップはキャンセルされました。")
-		Catch f As Exception
-			MsgStr = f.Message & vbCrLf & "ファイルのセットアップを中止します。"
+		Catch ex As Exception
+			MsgStr = ex.Message & vbCrLf & "ファイルのセットアップを中止します。"
 			MsgBox(MsgStr)
 		End Try
 		'終了する
@@ -117,8 +117,6 @@ Friend Class Form1
         ' skipped too.
         If (System.IO.File.Exists(BelvarenN) = True) Then
         Else
-            Dim shortcutCLSID As New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8")
-            Dim shellType As Type = Type.GetTypeFromCLSID(shortcutCLSID)
             ' The shell object is created by its ProgId, which finds the class of that name.
             wShell = CreateObject("WScript.Shell")
 
