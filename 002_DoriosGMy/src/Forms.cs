@@ -1,5 +1,5 @@
-// The forms that MyForms names. Nothing in the first commit calls a member of them but their
-// constructor, so each is the plainest Form; FormMain carries the program's title.
+// The forms that MyForms names. Nothing calls a member of them but their constructor, so each is
+// a plain Form; FormMain carries the program's title.
 using System.Windows.Forms;
 
 namespace DoriosG

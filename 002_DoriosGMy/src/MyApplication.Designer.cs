@@ -5,7 +5,6 @@ using System.ComponentModel;
 using System.Diagnostics;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
-using System.Threading;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.ApplicationServices;
 using Microsoft.VisualBasic.CompilerServices;
@@ -24,41 +23,28 @@ namespace DoriosG.My
 		[DebuggerNonUserCode]
 		private static void __ENCAddToList(object value)
 		{
-			object SyncObject = __ENCList;
-			bool lockTaken = false;
-			try
+			lock (__ENCList)
 			{
-				Monitor.Enter(SyncObject, ref lockTaken);
 				if (__ENCList.Count == __ENCList.Capacity)
 				{
 					int i = 0;
-					int num = __ENCList.Count - 1;
-					int num2 = i;
-					while (num2 <= num)
+					for (int j = 0; j < __ENCList.Count; j++)
 					{
-						WeakReference item = __ENCList[num2];
+						WeakReference item = __ENCList[j];
 						if (item.IsAlive)
 						{
-							if (num2 != i)
+							if (j != i)
 							{
-								__ENCList[i] = __ENCList[num2];
+								__ENCList[i] = __ENCList[j];
 							}
 							i++;
 						}
-						num2++;
 					}
 					__ENCList.RemoveRange(i, __ENCList.Count - i);
 					__ENCList.Capacity = __ENCList.Count;
 				}
 
-				__ENCList.Add(new WeakReference(RuntimeHelpers.GetObjectValue(value)));
-			}
-			finally
-			{
-				if (lockTaken)
-				{
-					Monitor.Exit(SyncObject);
-				}
+				__ENCList.Add(new WeakReference(value));
 			}
 		}
 

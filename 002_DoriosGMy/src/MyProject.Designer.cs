@@ -5,7 +5,6 @@ using System.ComponentModel;
 using System.ComponentModel.Design;
 using System.Diagnostics;
 using System.Reflection;
-using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using Microsoft.VisualBasic;
@@ -633,11 +632,6 @@ namespace DoriosG.My
 			[DebuggerHidden]
 			private static T Create__Instance__<T>(T Instance) where T : Form, new()
 			{
-				bool SetProjectError(Exception exception)
-				{
-					ProjectData.SetProjectError(exception);
-					return true;
-				}
 				if (Instance == null || Instance.IsDisposed)
 				{
 					if (m_FormBeingCreated != null)
@@ -655,7 +649,7 @@ namespace DoriosG.My
 					{
 						return Activator.CreateInstance<T>();
 					}
-					catch (TargetInvocationException tex) when (SetProjectError(tex) && tex.InnerException != null)
+					catch (TargetInvocationException tex) when (tex.InnerException != null)
 					{
 						throw new InvalidOperationException(Utils.GetResourceString("WinForms_SeeInnerException", tex.InnerException.Message), tex.InnerException);
 					}
@@ -682,7 +676,7 @@ namespace DoriosG.My
 			}
 
 			[EditorBrowsable(EditorBrowsableState.Never)]
-			public override bool Equals(object o) => base.Equals(RuntimeHelpers.GetObjectValue(o));
+			public override bool Equals(object o) => base.Equals(o);
 
 			[EditorBrowsable(EditorBrowsableState.Never)]
 			public override int GetHashCode() => base.GetHashCode();
@@ -699,7 +693,7 @@ namespace DoriosG.My
 		{
 			[EditorBrowsable(EditorBrowsableState.Never)]
 			[DebuggerHidden]
-			public override bool Equals(object o) => base.Equals(RuntimeHelpers.GetObjectValue(o));
+			public override bool Equals(object o) => base.Equals(o);
 
 			[DebuggerHidden]
 			[EditorBrowsable(EditorBrowsableState.Never)]
