@@ -72,9 +72,9 @@ Module BelvarenE
         BHei = Int((y - AHei) / 2) - 15
 
         '--- ウィンドウの相対的な位置と大きさ ---
-        frmDisplay(2).Visible = False  'FormHint
-        frmDisplay(3).Visible = False  'FormSolution
-        frmDisplay(6).Visible = False  'FormDispExam
+        frmDisplay(FHnt).Visible = False  'FormHint
+        frmDisplay(FSol).Visible = False  'FormSolution
+        frmDisplay(FExm).Visible = False  'FormDispExam
         FormDispInpAns.Close() 'FormDispInpAns
 
         'FormDispPro
@@ -135,8 +135,8 @@ Module BelvarenE
 		Dim SecNo As Integer
 		Dim LessonNo As Integer
 		Dim CHx As Integer
-		Dim FinishF As Boolean
-        Dim ForgetF As Boolean
+		Dim ArrangeF As Boolean
+        Dim HelpF As Boolean
 		Dim CX As String
 		Dim MsgNo As Integer
 		Dim FinishForm As FormFinish
@@ -187,7 +187,7 @@ Module BelvarenE
                 Case "L"
                     CHx = 2
                     LessonNo = BelvarenER.GetProNo(R(I).PNo, CHx)
-                    If LessonNo < 1 Or LessonNo > 80 Then
+                    If LessonNo < 1 Or LessonNo > MLess Then
                         Call ErrorProNo("講座番号が範囲外です。")
                         Exit Sub
                     Else
@@ -197,7 +197,7 @@ Module BelvarenE
                 Case "M"
                     CHx = 2
                     MsgNo = BelvarenER.GetProNo(R(I).PNo, CHx)
-                    If MsgNo < 1 Or MsgNo > 60 Then
+                    If MsgNo < 1 Or MsgNo > MMess Then
                         Call ErrorProNo("メッセージ番号が範囲外です。")
                         Exit Sub
                     Else
@@ -212,10 +212,10 @@ Module BelvarenE
                     FinishForm = New FormFinish
                     FinishForm.ShowDialog()
                 Case "A"
-                    FinishF = True
+                    ArrangeF = True
                     R(I).PNo = Mid(R(I).PNo, 3)
                 Case "H"
-                    ForgetF = True
+                    HelpF = True
                     R(I).PNo = Mid(R(I).PNo, 3)
                 Case ""
                     FormSelectLessE.Show()
@@ -245,15 +245,15 @@ Module BelvarenE
 
         If Not ExeF Then Exit Sub
 
-        If FinishF Then ArrangeForm()
+        If ArrangeF Then ArrangeForm()
 
-        If ForgetF Then
+        If HelpF Then
             ' StartF makes DisplayHelp add the opening lines and the close instruction. It is
             ' cleared right after, so later help views omit them.
             StartF = True
             DisplayHelp()
             StartF = False
-            frmDisplay(7).Activate()
+            frmDisplay(FHelp).Activate()
         End If
 
     End Sub
@@ -361,8 +361,8 @@ Module BelvarenE
 			.Text = "問題" & SheetNoX
 			.Tag = "問題"
 			.ClearRank()
-			If Len(Pro(0)) > 0 Then Call .DevideLine(Pro(0))
-			Call .DevideLine(FnProNo(M) & " " & Pro(M))
+			If Len(Pro(0)) > 0 Then Call .DivideLine(Pro(0))
+			Call .DivideLine(FnProNo(M) & " " & Pro(M))
 			Call .DisplayLine
 			Call .SetPicture
 			.Show()
@@ -378,7 +378,7 @@ Module BelvarenE
 			Call .ClearPicture()
 			.Text = "ヒント"
 			.ClearRank()
-			Call .DevideLine(Pro(M + 20))
+			Call .DivideLine(Pro(M + 20))
 			Call .DisplayLine
 			Call .SetPicture
 			.Show()
@@ -414,7 +414,7 @@ Module BelvarenE
                 Call BelvarenEval.MakeAnswer(SolX)
 			End If
 			.ClearRank()
-			Call .DevideLine(SolX)
+			Call .DivideLine(SolX)
 			Call .DisplayLine()
 			Call .SetPicture()
 			.Show()
@@ -439,7 +439,7 @@ Module BelvarenE
 			Call .ClearPicture()
             .Text = "入力例"
             .ClearRank()
-			Call .DevideLine(HP)
+			Call .DivideLine(HP)
 			Call .DisplayLine()
             Call .SetPicture()
             .Show()
@@ -464,18 +464,18 @@ Module BelvarenE
 			.ClearRank()
 			'--- タイトル ---
             ProLevel = 1
-            If Len(Pro(0)) > 0 Then Call .DevideLine(Pro(0))
+            If Len(Pro(0)) > 0 Then Call .DivideLine(Pro(0))
             '--- 問題 ---
             For M = M1 To M2
                 ' Problem lines are drawn at level 2 with no indent, while hint and answer lines
                 ' are drawn at level 3 indented by 32.
                 XSpace = 0
                 ProLevel = 2
-                Call .DevideLine(FnProNo(M) & " " & Pro(M))
+                Call .DivideLine(FnProNo(M) & " " & Pro(M))
                 XSpace = 32
                 ProLevel = 3
                 Hint = Pro(M + 20)
-                If Hint > "" Then Call .DevideLine("【ヒント】$" & Hint)
+                If Hint > "" Then Call .DivideLine("【ヒント】$" & Hint)
                 '--- 解答 ---
                 If Pro(M + 30) > "" Then
                     StdAnsX = Pro(M + 30)
@@ -483,7 +483,7 @@ Module BelvarenE
                     StdAnsX = Pro(M + 10)
                     Call BelvarenEval.MakeAnswer(StdAnsX)
                 End If
-                Call .DevideLine("【解答】$" & StdAnsX)
+                Call .DivideLine("【解答】$" & StdAnsX)
             Next
             Call .DisplayLine()
             Call .SetPicture()
@@ -534,20 +534,20 @@ Module BelvarenE
 			.ClearRank()
 			XSpace = 0
 			ProLevel = 1
-			If Len(Exm(0)) > 0 Then Call .DevideLine(Exm(0))
+			If Len(Exm(0)) > 0 Then Call .DivideLine(Exm(0))
 			ProLevel = 2
-			Call .DevideLine(FnProNo(M) & " " & Exm(M))
+			Call .DivideLine(FnProNo(M) & " " & Exm(M))
 			XSpace = 32
 			ProLevel = 3
 			StdAnsX = Exm(M + 20)
-			If StdAnsX > "" Then Call .DevideLine("【ヒント】$" & StdAnsX)
+			If StdAnsX > "" Then Call .DivideLine("【ヒント】$" & StdAnsX)
 			If Exm(M + 30) > "" Then
 				StdAnsX = Exm(M + 30)
 			Else
 				StdAnsX = Exm(M + 10)
                 Call BelvarenEval.MakeAnswer(StdAnsX)
 			End If
-			Call .DevideLine("【解答】$" & StdAnsX)
+			Call .DivideLine("【解答】$" & StdAnsX)
 			Call .DisplayLine()
 			Call .SetPicture()
 			.Show()
@@ -583,8 +583,8 @@ Module BelvarenE
 
     '=== 使用方法を表示する ===
     Public Sub DisplayHelp()
-		Dim File As String
-		Dim OutFile As String
+		Dim LineX As String
+		Dim InFile As String
 		
 		FForm = FHelp
 		With frmDisplay(FForm)
@@ -594,15 +594,15 @@ Module BelvarenE
 			If StartF Then
 				.Tag = .Text
                 .Text = "読み終えたら、右の［×］ボタンをクリックしてください。"
-                Call .DevideLine("ここには、『" & AppName & "』の使用方法や入力方法が記載されています。")
-				Call .DevideLine("このウィンドウは［ヘルプ］－［使用方法］で表示できます。")
+                Call .DivideLine("ここには、『" & AppName & "』の使用方法や入力方法が記載されています。")
+				Call .DivideLine("このウィンドウは［ヘルプ］－［使用方法］で表示できます。")
 			End If
 			Try
-				OutFile = Path.Combine(BelvarenPath, "HelpE.txt")
-                Call srOpen(OutFile)
+				InFile = Path.Combine(BelvarenPath, "HelpE.txt")
+                Call srOpen(InFile)
 				While Not (srEndOfStream())
-                    File = srReadLine()
-					Call .DevideLine(File)
+                    LineX = srReadLine()
+					Call .DivideLine(LineX)
 				End While
                 Call srClose()
             Catch
@@ -638,8 +638,6 @@ Module BelvarenE
     End Sub
 #Region " iバージョン16.12 deI14.02.02 "
     Public Function GetAnsStatus(ByRef M As Integer) As String
-        Dim l_true As Boolean = True
-
 		' A full-width blank means not tried, × means tried and wrong, and ○ means right.
 		GetAnsStatus = ""
 		If Not AnsF(M) Then
@@ -650,7 +648,7 @@ Module BelvarenE
                 GetAnsStatus = "×"
             End If
         Else
-            If AnsF(M) = l_true Then
+            If AnsF(M) Then
                 GetAnsStatus = "○"
             End If
         End If
@@ -660,21 +658,19 @@ Module BelvarenE
 #Region " iバージョン16.3 deI14.02.02 "
     Public Sub SoundA(ByRef FileName As String)
         Dim PlayX As String
-        Dim SoundF As Integer
         If Not HelloF Then Exit Sub
         PlayX = Path.Combine(BelvarenPath, FileName)
         ' The 0x20000 flag tells PlaySound the string is a file name and plays it synchronously,
         ' so the caller waits until the sound ends.
-        SoundF = PlaySound(PlayX, 0, &H20000)
+        Call PlaySound(PlayX, 0, &H20000)
     End Sub
     Public Sub Sound(ByRef FileName As String)
 		Dim PlayX As String
-		Dim PlayRet As Integer
 		If Not BelvarenER.SoundF Then Exit Sub
 		If Student(StudentNo).Sound = 0 Then Exit Sub
         PlayX = Path.Combine(BelvarenPath, FileName)
         ' Adding 1 plays the sound asynchronously, so the call returns at once.
-        PlayRet = PlaySound(PlayX, 0, &H20001)
+        Call PlaySound(PlayX, 0, &H20001)
     End Sub
 #End Region
 

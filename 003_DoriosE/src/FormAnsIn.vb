@@ -438,7 +438,7 @@ Friend Class FormAnsIn
 	End Sub
 	
 	Public Sub DispInp()
-        Me.Text = frmDisplay(1).Text & " " & FnProNo(M) & "　" & (AnsN(M) + 1).ToString & " 回目の解答です。"
+        Me.Text = frmDisplay(FPro).Text & " " & FnProNo(M) & "　" & (AnsN(M) + 1).ToString & " 回目の解答です。"
         Me.FormBorderStyle = Me.FormBorderStyle 'Mono は MDI 子フォームの見出しを、Text が変わっても枠を設定し直すまで描き直さない
         Text1.Text = InpAns(M)
     End Sub

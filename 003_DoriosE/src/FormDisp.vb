@@ -53,7 +53,7 @@ Friend Class FormDisp
     End Sub
 
     '行を分割して配列に入れる
-    Sub DevideLine(ByVal W As String)
+    Sub DivideLine(ByVal W As String)
         Dim Wa As String
         Dim OverF As Boolean
         Dim P As Integer
@@ -151,7 +151,7 @@ Friend Class FormDisp
     Sub ClearPicture()
         Dim BackColor As Integer
 
-        If FormNo <> 4 Then
+        If FormNo <> FHlp Then
             BackColor = &HFFFFFF
         Else
             BackColor = &HFFFF80 'ライトシアン
@@ -195,7 +195,7 @@ Friend Class FormDisp
     End Sub
 
     Private Sub FormDisp_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        If FormNo = 5 Then
+        If FormNo = FPHS Then
             Me.WindowState = FormWindowState.Maximized
         Else
             ' Mid(Str(n), 2) drops the leading space Str puts before a non-negative number, giving
@@ -203,7 +203,7 @@ Friend Class FormDisp
             VBAll.LoadForm(Me, "frmDisplay" & Mid(Str(FormNo), 2))
         End If
 
-        If FormNo = 4 Then
+        If FormNo = FHlp Then
             'ライトシアンに設定
             Picture1.BackColor = System.Drawing.ColorTranslator.FromOle(16777152)
         End If
@@ -216,8 +216,6 @@ Friend Class FormDisp
     Private Sub FormDisp_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
         Dim WW As Integer 'フォームの幅
         Dim WH As Integer 'フォームの高さ
-        Dim DW As Integer 'ドリ領域の幅
-        Dim DH As Integer 'ドリ領域の高さ
         Dim SH As Integer
         Dim CW As Integer
         Dim CH As Integer
@@ -301,14 +299,14 @@ Friend Class FormDisp
 
     Private Sub FormDisp_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If Not LoadF Then Exit Sub 'Mono は一度も表示されなかった子フォームにも FormClosing を送る
-        If FormNo = 5 Then
+        If FormNo = FPHS Then
             Exit Sub 'データ分析ウィンドウはフォームを閉じない
         End If
         ' A user close only hides the window. Windows 1 and 4 are not even hidden, and window 5
         ' closes normally without saving its layout.
         If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
             eventArgs.Cancel = True
-            If Not (FormNo = 1 Or FormNo = 4) Then 'ドリ表示ウィンドウ、対策則表示は隠さない。
+            If Not (FormNo = FPro Or FormNo = FHlp) Then 'ドリ表示ウィンドウ、対策則表示は隠さない。
                 Me.WindowState = FormWindowState.Normal
                 Me.Visible = False
             End If
@@ -491,8 +489,6 @@ Friend Class FormDisp
     End Sub
 
     Private Sub Picture1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Picture1.MouseMove
-        Dim Button As Integer = eventArgs.Button \ &H100000
-        Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
         Dim X As Integer = eventArgs.X
         Dim Y As Integer = eventArgs.Y
         Dim A As Integer
@@ -528,9 +524,6 @@ Friend Class FormDisp
 
     Private Sub Picture1_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Picture1.MouseUp
         Dim Button As Integer = eventArgs.Button \ &H100000
-        Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Integer = eventArgs.X
-        Dim Y As Integer = eventArgs.Y
 
         ' MouseButtons.Left divided by &H100000 is 1, so only releasing the left button ends the
         ' drag.

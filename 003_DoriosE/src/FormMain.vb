@@ -40,7 +40,7 @@ System.Windows.Forms.ToolStripMenuItem
             Dim I As Integer
             ' All eight display forms are created here, although this form only uses indexes 1, 2,
             ' 3, 4, 6 and 7: problem, hint, solution, input example, example and usage help.
-            For I = 0 To 7
+            For I = 0 To MForm
                 frmDisplay(I) = New FormDisp(I <> FPHS)
                 frmDisplay(I).FormNo = I
 
@@ -237,8 +237,8 @@ System.Windows.Forms.ToolStripMenuItem
         If eventArgs.CloseReason = CloseReason.UserClosing Then
             Dim Ans As Integer
             Ans = MsgOKCancel("ドリオスを終了します。")
-            ' An answer of 2 keeps the window open, and the state is not cleared.
-            If Ans = 2 Then
+            ' キャンセル keeps the window open, and the state is not cleared.
+            If Ans = vbCancel Then
                 eventArgs.Cancel = True
                 Exit Sub
 
@@ -457,12 +457,12 @@ System.Windows.Forms.ToolStripMenuItem
                 Case 1
                     DisplayPro()
 
-                    frmDisplay(1).Activate()
+                    frmDisplay(FPro).Activate()
 
                 Case 2
                     DisplayHlp()
 
-                    frmDisplay(4).Activate()
+                    frmDisplay(FHlp).Activate()
                 Case 3
                     FormAnsIn.Show()
                     FormAnsIn.Activate()
@@ -479,17 +479,17 @@ System.Windows.Forms.ToolStripMenuItem
                 Case 7
                     DisplayHnt()
 
-                    frmDisplay(2).Activate()
+                    frmDisplay(FHnt).Activate()
                 Case 8
                     DisplayExm()
-                    ' frmDisplay(6) is activated only if ExmF(0) is set after DisplayExm.
+                    ' frmDisplay(FExm) is activated only if ExmF(0) is set after DisplayExm.
                     If ExmF(0) Then
-                        frmDisplay(6).Activate()
+                        frmDisplay(FExm).Activate()
                     End If
                 Case 9
                     DisplaySol()
 
-                    frmDisplay(3).Activate()
+                    frmDisplay(FSol).Activate()
                 Case 11
 
                     ' Mid(Str(n), 2) drops the leading space Str gives a non-negative number, e.g.
@@ -598,8 +598,8 @@ System.Windows.Forms.ToolStripMenuItem
 
                     N = MsgOKCancel("この問題を後回しにします。" & vbCrLf _
                           & "次回は、現在正解している小問の有無に関わらず新しい問題が出題されます。")
-                    ' N is reused for the dialog answer; 1 means OK.
-                    If N = 1 Then
+                    ' N is reused for the dialog answer.
+                    If N = vbOK Then
 
                         '		問題 M の問番号を消去；
                         DeleteProNo(FirstS)
@@ -674,19 +674,19 @@ System.Windows.Forms.ToolStripMenuItem
                     If OkF = True Then
                         ScreenFontName = DisplayFontName
                         ScreenFontSize = DisplayFontSize
-                        If frmDisplay(1).LoadF = True Then
+                        If frmDisplay(FPro).LoadF = True Then
                             DisplayPro1()
                         End If
-                        If frmDisplay(2).LoadF = True Then
+                        If frmDisplay(FHnt).LoadF = True Then
                             DisplayHnt()
                         End If
-                        If frmDisplay(3).LoadF = True Then
+                        If frmDisplay(FSol).LoadF = True Then
                             DisplaySol()
                         End If
-                        If frmDisplay(4).LoadF = True Then
+                        If frmDisplay(FHlp).LoadF = True Then
                             DisplayHlp()
                         End If
-                        If frmDisplay(6).LoadF = True Then
+                        If frmDisplay(FExm).LoadF = True Then
                             DisplayExm()
                         End If
 
@@ -745,8 +745,8 @@ System.Windows.Forms.ToolStripMenuItem
                 Case 1
                     DisplayHelp()
 
-                    frmDisplay(7).SendToBack() 'Mono: 隠した MDI 子は再表示で前に出ず Activate も上げないので、後ろへ回してから上げる
-                    frmDisplay(7).Activate()
+                    frmDisplay(FHelp).SendToBack() 'Mono: 隠した MDI 子は再表示で前に出ず Activate も上げないので、後ろへ回してから上げる
+                    frmDisplay(FHelp).Activate()
                 Case 2
                     Dim Dlg As FormQuestion
                     Dlg = New FormQuestion
@@ -779,7 +779,7 @@ System.Windows.Forms.ToolStripMenuItem
         I = InStr(W, "M")
         If I > 0 Then
             J = Val(Mid(W, I + 1))
-            If 1 <= J And J <= 60 Then
+            If 1 <= J And J <= MMess Then
                 DisplayMsg(J)
             End If
         End If
@@ -821,12 +821,12 @@ System.Windows.Forms.ToolStripMenuItem
             Me.MenuChange.Enabled = False
             Me.MenuTool.Enabled = True
 
-            ' The usage help window frmDisplay(7) is left open when no problem is running.
-            frmDisplay(1).Visible = False
-            frmDisplay(2).Visible = False
-            frmDisplay(3).Visible = False
-            frmDisplay(4).Visible = False
-            frmDisplay(6).Visible = False
+            ' The usage help window frmDisplay(FHelp) is left open when no problem is running.
+            frmDisplay(FPro).Visible = False
+            frmDisplay(FHnt).Visible = False
+            frmDisplay(FSol).Visible = False
+            frmDisplay(FHlp).Visible = False
+            frmDisplay(FExm).Visible = False
 
             FormAnsIn.Close()
             FormDispInpAns.Close()
@@ -867,7 +867,7 @@ System.Windows.Forms.ToolStripMenuItem
     Public Sub MenuPrintDo()
 
 
-        FForm = -1
+        FForm = FPrn
 
         SetBelvarenPaper()
 
