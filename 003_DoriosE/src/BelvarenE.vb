@@ -687,9 +687,7 @@ Module BelvarenE
         End If
         Try
             '--- 問題セット設定ファイルの保存 ---
-1:
             Call swOpen(OutFile, False)
-2:
             Call swWriteData("5.03")    'Ver4.92以降のみ
             Call swWriteData(ChapNo) '章
             Call swWriteData(SecNo) '節
@@ -721,26 +719,26 @@ Module BelvarenE
                 Call swWriteLine(E1(I)) '項目名
                 Call swWriteLine(E2(I)) '書式
             Next
-            Call swWriteData(NA) '定数・関数の数
+            Call swWriteData(NA) '含むべき文字列の数
             For I = 1 To NA
-                Call swWriteLine(CA(I)) '定数・関数
+                Call swWriteLine(CA(I)) '含むべき文字列
             Next
-            Call swWriteData(NB) '演算記号の数
+            Call swWriteData(NB) '含んではいけない文字列の数
             For I = 1 To NB
                 Call swWriteLine(CB(I))
             Next
-            Call swWriteData(NK) '過去問の数
+            Call swWriteData(NK) 'ファンクションキーの数
             For I = 1 To NK
-                Call swWriteLine(FK(I)) 'データファイル名（＊.PAT）
+                Call swWriteLine(FK(I)) 'ファンクションキーの文字
             Next
             ' FK holds ten names, and unused slots are blanked.
             For I = NK + 1 To 10
                 FK(I) = ""
             Next
-            Call swWriteData(CM) '事前処理・後処理の有無
+            Call swWriteData(CM) '1: コンマは演算子
             Call swWriteData(DP) '数値検査の方法
             Call swWriteData(AA) '解答指定の方法
-            Call swWriteData(LW) '入力長(1文字2)
+            Call swWriteData(LW) '不合格のとき戻る節
             Call swWriteLine(HP) '入力例
             '--- 例題文 ---
             If ExmF(0) Then
@@ -774,9 +772,7 @@ Module BelvarenE
 		InFile = Path.Combine(FnStudPath, FNStudPro(StudentNo))
 		
 		Try
-1:
 			Call srOpen(InFile)
-2:
 			'--- 戦略ファイル ---
 			Call srReadData(Ver)
 			Call srReadData(ChapNo)
@@ -882,7 +878,6 @@ Module BelvarenE
 		
 		Try
             While (True)
-1:
                 Call swOpen(RFile, True)
 
                 If MR <= 0 Then Exit While
