@@ -75,7 +75,7 @@ Module BelvarenER
     Public DisplayFontNameE As String
     Public DisplayFontSizeE As Single
     '印刷関連
-    Public PaperNameE As String
+    Public PaperKindE As String
     Public PaperLandE As Boolean
     Public PrinterMarginLeftE As Single
     Public PrinterMarginTopE As Single
@@ -93,15 +93,12 @@ Module BelvarenER
 
     Public Sub DeleteProNo(ByRef W As String) '生徒の項目を消す
         Dim Cn As Integer       '新章番号
-        Dim Cp As Integer       '章番号保持
         Dim Sn As Integer       '新節番号
-        Dim Sp As Integer       '節番号保持
         Dim K As String         '種別
         Dim Len As Integer
         Dim W1 As String
         Dim W2 As String
         Dim I As Integer
-        Dim J As Integer
 
         I = InStr(W, ",")
         W1 = Left(W, I - 1)
@@ -542,17 +539,14 @@ Errs:
         Dim AllF As Boolean
         Dim B As String
         Dim Col As Integer
-        Dim Ctr As Integer
         Dim FilePath As String
         Dim I As Integer
-        Dim J As String
         Dim K As Integer
         Dim Line(10) As String
         Dim Result As String
         Dim R As String
         Dim RS As Integer
         Dim V As Boolean
-        Dim W As Integer
         Dim X As Integer
         Dim Y As Integer
 

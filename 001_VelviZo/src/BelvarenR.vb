@@ -20,9 +20,9 @@ Module BelvarenR
     ''' <summary>
     ''' Flags are indexed by student number 1 to 100, matching the loop in LoadStud.
     ''' </summary>
-    Public ChangedStud(100) As Boolean
+    Public ChangedStud(MStud) As Boolean
 
-    Public FA As String, FB As String, FWord As String, RWord As String, ReplaceP As Integer
+    Public FWord As String, RWord As String, ReplaceP As Integer
     Public ReplaceF As Boolean, FoundF As Boolean
 
     Public DisplayProF As Boolean, SelectProNo As String
@@ -190,7 +190,7 @@ Module BelvarenR
         Dim I As Integer
 
         LoadStudName()
-        For I = 1 To 100
+        For I = 1 To MStud
             If Student(I).Number > "" Then LoadStudPNo(I)
         Next I
         ' Cleared after loading so loaded data is not counted as unsaved edits.

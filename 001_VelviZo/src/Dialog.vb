@@ -2,13 +2,13 @@ Module Dialog
 
     Public Sub GetFolder(ByRef FPath As String)
         ' Keeps the starting path, because FPath is overwritten before the comparison.
-        Dim wadminFile As String = FPath
+        Dim OldPath As String = FPath
         With FormMain.FolderBrowserDialog1
             .SelectedPath = FPath
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 FPath = .SelectedPath
                 ' Confirming the unchanged folder still clears OkF.
-                If wadminFile <> FPath Then
+                If OldPath <> FPath Then
                     BelvarenSub.OkF = True
                 Else
                     BelvarenSub.OkF = False

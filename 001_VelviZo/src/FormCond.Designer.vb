@@ -82,9 +82,9 @@
         Me.lblAnswerN = New System.Windows.Forms.Label
         Me.lblSuccessN = New System.Windows.Forms.Label
         Me.lblSuccessP = New System.Windows.Forms.Label
-        Me.grpHellow = New System.Windows.Forms.GroupBox
-        Me.optHellowYes = New System.Windows.Forms.RadioButton
-        Me.optHellowNo = New System.Windows.Forms.RadioButton
+        Me.grpHello = New System.Windows.Forms.GroupBox
+        Me.optHelloYes = New System.Windows.Forms.RadioButton
+        Me.optHelloNo = New System.Windows.Forms.RadioButton
         Me.grpSound = New System.Windows.Forms.GroupBox
         Me.optSoundNo = New System.Windows.Forms.RadioButton
         Me.optSoundYes = New System.Windows.Forms.RadioButton
@@ -96,7 +96,7 @@
         Me.grpRepeat.SuspendLayout()
         Me.grpPrint.SuspendLayout()
         Me.grpLow.SuspendLayout()
-        Me.grpHellow.SuspendLayout()
+        Me.grpHello.SuspendLayout()
         Me.grpSound.SuspendLayout()
         Me.grpStop.SuspendLayout()
         Me.SuspendLayout()
@@ -457,42 +457,42 @@
         Me.lblSuccessP.Text = "合格正答率(％）"
         Me.ToolTip1.SetToolTip(Me.lblSuccessP, "0～100")
         '
-        'grpHellow
+        'grpHello
         '
-        Me.grpHellow.Controls.Add(Me.optHellowYes)
-        Me.grpHellow.Controls.Add(Me.optHellowNo)
-        Me.grpHellow.Location = New System.Drawing.Point(456, 22)
-        Me.grpHellow.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.grpHellow.Name = "grpHellow"
-        Me.grpHellow.Padding = New System.Windows.Forms.Padding(0)
-        Me.grpHellow.Size = New System.Drawing.Size(183, 51)
-        Me.grpHellow.TabIndex = 14
-        Me.grpHellow.TabStop = False
-        Me.grpHellow.Text = "挨拶"
+        Me.grpHello.Controls.Add(Me.optHelloYes)
+        Me.grpHello.Controls.Add(Me.optHelloNo)
+        Me.grpHello.Location = New System.Drawing.Point(456, 22)
+        Me.grpHello.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.grpHello.Name = "grpHello"
+        Me.grpHello.Padding = New System.Windows.Forms.Padding(0)
+        Me.grpHello.Size = New System.Drawing.Size(183, 51)
+        Me.grpHello.TabIndex = 14
+        Me.grpHello.TabStop = False
+        Me.grpHello.Text = "挨拶"
         '
-        'optHellowYes
+        'optHelloYes
         '
-        Me.optHellowYes.AutoSize = True
-        Me.optHellowYes.Location = New System.Drawing.Point(11, 20)
-        Me.optHellowYes.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.optHellowYes.Name = "optHellowYes"
-        Me.optHellowYes.Size = New System.Drawing.Size(52, 19)
-        Me.optHellowYes.TabIndex = 4
-        Me.optHellowYes.TabStop = True
-        Me.optHellowYes.Text = "する"
-        Me.optHellowYes.UseVisualStyleBackColor = False
+        Me.optHelloYes.AutoSize = True
+        Me.optHelloYes.Location = New System.Drawing.Point(11, 20)
+        Me.optHelloYes.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.optHelloYes.Name = "optHelloYes"
+        Me.optHelloYes.Size = New System.Drawing.Size(52, 19)
+        Me.optHelloYes.TabIndex = 4
+        Me.optHelloYes.TabStop = True
+        Me.optHelloYes.Text = "する"
+        Me.optHelloYes.UseVisualStyleBackColor = False
         '
-        'optHellowNo
+        'optHelloNo
         '
-        Me.optHellowNo.AutoSize = True
-        Me.optHellowNo.Location = New System.Drawing.Point(96, 20)
-        Me.optHellowNo.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.optHellowNo.Name = "optHellowNo"
-        Me.optHellowNo.Size = New System.Drawing.Size(64, 19)
-        Me.optHellowNo.TabIndex = 5
-        Me.optHellowNo.TabStop = True
-        Me.optHellowNo.Text = "しない"
-        Me.optHellowNo.UseVisualStyleBackColor = False
+        Me.optHelloNo.AutoSize = True
+        Me.optHelloNo.Location = New System.Drawing.Point(96, 20)
+        Me.optHelloNo.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.optHelloNo.Name = "optHelloNo"
+        Me.optHelloNo.Size = New System.Drawing.Size(64, 19)
+        Me.optHelloNo.TabIndex = 5
+        Me.optHelloNo.TabStop = True
+        Me.optHelloNo.Text = "しない"
+        Me.optHelloNo.UseVisualStyleBackColor = False
         '
         'grpSound
         '
@@ -590,7 +590,7 @@
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.grpStop)
         Me.Controls.Add(Me.grpSound)
-        Me.Controls.Add(Me.grpHellow)
+        Me.Controls.Add(Me.grpHello)
         Me.Controls.Add(Me.txtLastWord)
         Me.Controls.Add(Me.txtFirstWord)
         Me.Controls.Add(Me.txtEndWord)
@@ -628,8 +628,8 @@
         Me.grpPrint.PerformLayout()
         Me.grpLow.ResumeLayout(False)
         Me.grpLow.PerformLayout()
-        Me.grpHellow.ResumeLayout(False)
-        Me.grpHellow.PerformLayout()
+        Me.grpHello.ResumeLayout(False)
+        Me.grpHello.PerformLayout()
         Me.grpSound.ResumeLayout(False)
         Me.grpSound.PerformLayout()
         Me.grpStop.ResumeLayout(False)
@@ -638,9 +638,9 @@
         Me.PerformLayout()
 
     End Sub
-    Public WithEvents grpHellow As System.Windows.Forms.GroupBox
-    Public WithEvents optHellowYes As System.Windows.Forms.RadioButton
-    Public WithEvents optHellowNo As System.Windows.Forms.RadioButton
+    Public WithEvents grpHello As System.Windows.Forms.GroupBox
+    Public WithEvents optHelloYes As System.Windows.Forms.RadioButton
+    Public WithEvents optHelloNo As System.Windows.Forms.RadioButton
     Public WithEvents grpSound As System.Windows.Forms.GroupBox
     Public WithEvents optSoundNo As System.Windows.Forms.RadioButton
     Public WithEvents optSoundYes As System.Windows.Forms.RadioButton

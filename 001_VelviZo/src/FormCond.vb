@@ -24,7 +24,7 @@ Friend Class FormCond
         If RepeatF = True Then optRepeatYes.Checked = True Else optRepeatNo.Checked = True
         If PrintF = True Then optPrintYes.Checked = True Else optPrintNo.Checked = True
         If LowF = True Then optLowYes.Checked = True Else optLowNo.Checked = True
-        If HelloF = True Then optHellowYes.Checked = True Else optHellowNo.Checked = True
+        If HelloF = True Then optHelloYes.Checked = True Else optHelloNo.Checked = True
         If SoundF = True Then optSoundYes.Checked = True Else optSoundNo.Checked = True
         If StoppedF = True Then optStopYes.Checked = True Else optStopNo.Checked = True
         '                   |自動実行項目設定|
@@ -97,7 +97,7 @@ Friend Class FormCond
         RepeatF = optRepeatYes.Checked
         PrintF = optPrintYes.Checked
         LowF = optLowYes.Checked
-        HelloF = optHellowYes.Checked
+        HelloF = optHelloYes.Checked
         SoundF = optSoundYes.Checked
         StoppedF = optStopYes.Checked
         '                    |自動実行項目設定|

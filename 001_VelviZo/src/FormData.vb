@@ -13,10 +13,10 @@ Friend Class FormData
     ''' positive code can be undone, a negative code was undone and can be redone, and 0 ends the
     ''' chain in both directions.
     ''' </summary>
-    Public DoMenu(10) As Integer
-    Dim DoIS(10), DoIE(10), DoJS(10), DoJE(10) As Integer
-    Dim DoA(10), DoB(10) As String
-    Dim DoTopRow(10), DoLeftCol(10) As Integer
+    Public DoMenu(DoMax) As Integer
+    Dim DoIS(DoMax), DoIE(DoMax), DoJS(DoMax), DoJE(DoMax) As Integer
+    Dim DoA(DoMax), DoB(DoMax) As String
+    Dim DoTopRow(DoMax), DoLeftCol(DoMax) As Integer
     Dim JP, IP As Integer
     Dim CaptionTop As String
 
@@ -40,7 +40,7 @@ Friend Class FormData
             Case 1
                 LoadGroup()
 
-                MMax = 60 : JN = 1
+                MMax = MGroup : JN = 1
 
                 ColWidth(0) = 4
                 ColWidth(1) = 14
@@ -49,7 +49,7 @@ Friend Class FormData
                 WorkC = "グループ名"
             Case 2
                 LoadLesson()
-                MMax = 80 : JN = 2
+                MMax = MLess : JN = 2
                 ColWidth(0) = 4
                 ColWidth(1) = 14
                 ColWidth(2) = 60
@@ -59,7 +59,7 @@ Friend Class FormData
 
             Case 4
                 LoadMess()
-                MMax = 60 : JN = 1
+                MMax = MMess : JN = 1
                 ColWidth(0) = 4
                 ColWidth(1) = 100
 
@@ -68,7 +68,7 @@ Friend Class FormData
 
             Case 3
                 LoadStud()
-                MMax = 100 : JN = 15
+                MMax = MStud : JN = 15
                 ColWidth(0) = 4
                 ColWidth(1) = 8
                 ColWidth(2) = 14
@@ -455,23 +455,21 @@ Friend Class FormData
                 FormRep.Text = "置換－" & FormMain.ActiveMdiChild.Text
                 FormRep.ShowDialog()
             Case 17
-                Dim DT As DataGridView
                 ' Only rows up to the last non-empty one are copied, as tab-separated lines with
                 ' the row and column headers.
-                Rn = GetDataN() : DT = DataGridView1
-                ClipT = CStr(DT.TopLeftHeaderCell.Value)
+                Rn = GetDataN()
+                ClipT = CStr(DataGridView1.TopLeftHeaderCell.Value)
                 For J = 1 To JN
-                    ClipT = ClipT & vbTab & CStr(DT.Columns(J - 1).HeaderCell.Value)
+                    ClipT = ClipT & vbTab & CStr(DataGridView1.Columns(J - 1).HeaderCell.Value)
                 Next
                 ClipT = ClipT & vbCrLf
                 For N1 = 1 To Rn
-                    ClipT = ClipT & CStr(DT.Rows(N1 - 1).HeaderCell.Value)
+                    ClipT = ClipT & CStr(DataGridView1.Rows(N1 - 1).HeaderCell.Value)
                     For J = 1 To JN
-                        ClipT = ClipT & vbTab & CStr(DT.Rows(N1 - 1).Cells(J - 1).Value)
+                        ClipT = ClipT & vbTab & CStr(DataGridView1.Rows(N1 - 1).Cells(J - 1).Value)
                     Next
                     ClipT = ClipT & vbCrLf
                 Next
-                DT = Nothing
                 SetClipData()
         End Select
     End Sub
@@ -525,13 +523,13 @@ Friend Class FormData
         ' The undone slot is negated, not cleared, so ReDo can find it and restore its code.
         DoMenu(DoIndex) = -DoMenu(DoIndex)
         DoIndex = DoIndex - 1
-        If DoIndex < 0 Then DoIndex = 10
+        If DoIndex < 0 Then DoIndex = DoMax
     End Sub
 
     Public Sub ReDo()
         Dim A As String = "", B As String = "", Pr As Integer, I1 As Integer, J1 As Integer, I2 As Integer, J2 As Integer,
             N1 As Integer, N2 As Integer, AM As String = "", BM As String = "", DoP As Integer
-        DoP = DoIndex + 1 : If DoP > 10 Then DoP = 0
+        DoP = DoIndex + 1 : If DoP > DoMax Then DoP = 0
         ' Redo is possible only when the next slot holds a negated code. A new SetDo zeroes that
         ' slot, so any new edit ends the redo chain.
         If DoMenu(DoP) >= 0 Then Exit Sub
@@ -659,11 +657,11 @@ Friend Class FormData
     Public Sub SetDo(ByRef P As Integer, ByRef I1 As Integer, ByRef J1 As Integer,
         ByRef I2 As Integer, ByRef J2 As Integer, ByRef A As String, ByRef B As String)
         ' Advances around the ring. After 10 comes 0, so the oldest entry is overwritten.
-        DoIndex = DoIndex + 1 : If DoIndex > 10 Then DoIndex = 0
+        DoIndex = DoIndex + 1 : If DoIndex > DoMax Then DoIndex = 0
         DoMenu(DoIndex) = P
         DoIS(DoIndex) = I1 : DoJS(DoIndex) = J1 : DoIE(DoIndex) = I2 : DoJE(DoIndex) = J2
         DoA(DoIndex) = A : DoB(DoIndex) = B
-        Dim DoN As Integer = DoIndex + 1 : If DoN > 10 Then DoN = 0
+        Dim DoN As Integer = DoIndex + 1 : If DoN > DoMax Then DoN = 0
         ' The scroll position is kept so undo and redo can bring the edited area back into view.
         DoMenu(DoN) = 0 : DoTopRow(DoIndex) = DataGridView1.FirstDisplayedScrollingRowIndex : DoLeftCol(DoIndex) = DataGridView1.FirstDisplayedScrollingColumnIndex
         ChangeF = True
@@ -699,7 +697,7 @@ Friend Class FormData
         ' returns 3 and leaves "1,15,x". With no comma the whole string is used and A becomes
         ' empty.
         J = InStr(A, ",") : If J = 0 Then B1 = A : A = "" Else B1 = Strings.Left(A, J - 1) : A = Mid(A, J + 1)
-        Return CInt(CDbl(Val(B1)))
+        Return CInt(Val(B1))
     End Function
 
     Public Function DoReadStr(ByRef A As String) As String
@@ -904,7 +902,7 @@ Friend Class FormData
         ' Static so the lines captured on page 1 remain for later pages. The text comes from
         ' FormDataA(2), for the rows selected in this grid. Up to 80 rows fit, which matches the
         ' course grid's MMax.
-        Static SupP(80, 1) As String, SX1 As Integer, SX2 As Integer
+        Static SupP(MLess, 1) As String, SX1 As Integer, SX2 As Integer
         If PageNo = 1 Then
             With BelvarenR.FormDataA(2).DataGridView1
                 GetSelectRows(DataGridView1, SX1, SX2)

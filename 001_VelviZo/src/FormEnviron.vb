@@ -3,16 +3,12 @@ Option Explicit On
 Friend Class FormEnviron
 	Inherits System.Windows.Forms.Form
 	
-	Dim BelvarenPath1 As String
 	Dim ProbPath1 As String
-	Dim StudPath1 As String
 	
 	Private Sub FormEnviron_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		LoadForm(Me, Nothing)
 		
-		BelvarenPath1 = BelvarenPath
 		ProbPath1 = ProbPath
-		StudPath1 = StudPath
 		
 		txtBelvarenPath.Text = BelvarenPath
 		txtProbPath.Text = ProbPath

@@ -36,7 +36,7 @@ Friend Class FormMain
 
         Dim I As Integer
         'フォームのデータクラスを登録
-        For I = 0 To 4
+        For I = 0 To PMess
             FormDataA(I) = New FormData
             FormDataA(I).FormNo = I
         Next
@@ -261,13 +261,13 @@ Friend Class FormMain
 
     Private Sub MenuTool_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles MenuTool.DropDownOpening
 
-        Dim FM As Form = GetForm()
+        GetForm()
 
     End Sub
 
     Private Sub MenuHelp_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles MenuHelp.DropDownOpening
 
-        Dim FM As Form = GetForm()
+        GetForm()
 
     End Sub
 
@@ -307,7 +307,7 @@ Friend Class FormMain
                         With FormDataA(3).DataGridView1
                             Dim JN As Integer = FormDataA(3).JN
 
-                            For i = 1 To 100
+                            For i = 1 To MStud
                                 Try
                                     My.Computer.FileSystem.DeleteFile(IO.Path.Combine(FnStudPath(), FNStudResult(i)))
                                 Catch ex As Exception
@@ -428,7 +428,7 @@ Friend Class FormMain
             Select Case Index
 
                 Case 1
-                    NGroup = 60
+                    NGroup = MGroup
                     FormEditShow(1)
 
                 Case 2
@@ -440,11 +440,11 @@ Friend Class FormMain
                     End With
 
                 Case 3
-                    NLess = 80
+                    NLess = MLess
                     FormEditShow(2)
 
                 Case 4
-                    NMess = 60
+                    NMess = MMess
                     FormEditShow(4)
 
                 Case 6
@@ -457,7 +457,7 @@ Friend Class FormMain
                     FormDataA(1).Enabled = False
 
 
-                    NStud = 100
+                    NStud = MStud
 
                     FormEditShow(3)
 
@@ -512,7 +512,7 @@ Friend Class FormMain
         Call Swap(DisplayMarginRightE, DisplayMarginRight)
         Call Swap(DisplayFontNameE, DisplayFontName)
         Call Swap(DisplayFontSizeE, DisplayFontSize)
-        Call Swap(PaperNameE, PaperKind)
+        Call Swap(PaperKindE, PaperKind)
         Call Swap(PaperLandE, PaperLand)
         Call Swap(PrinterMarginLeftE, PrinterMarginLeft)
         Call Swap(PrinterMarginTopE, PrinterMarginTop)
@@ -535,9 +535,9 @@ Friend Class FormMain
             Select Case Index
 
                 Case 1
-                    Dim FormData = New FormReport
-                    FormData.MenuNo = 1
-                    FormData.ShowDialog()
+                    Dim frmFormReport = New FormReport
+                    frmFormReport.MenuNo = 1
+                    frmFormReport.ShowDialog()
 
                 Case 2
                     If GName(GroupNo) > "" Then
@@ -551,9 +551,9 @@ Friend Class FormMain
                     End If
 
                 Case 4
-                    Dim FormData = New FormReport
-                    FormData.MenuNo = 2
-                    FormData.ShowDialog()
+                    Dim frmFormReport = New FormReport
+                    frmFormReport.MenuNo = 2
+                    frmFormReport.ShowDialog()
 
                 Case 5
                     Dim FD As FormData = Me.ActiveMdiChild
@@ -584,8 +584,8 @@ Friend Class FormMain
                     If GName(GroupNo) > "" Then
                         LoadStudName()
                         If NStud > 0 Then
-                            Dim frmFormData = New FormView
-                            frmFormData.ShowDialog()
+                            Dim frmFormView = New FormView
+                            frmFormView.ShowDialog()
                         Else
                             MsgOkE(GName(GroupNo) & "には、生徒名が登録されていません。")
                         End If
@@ -618,7 +618,7 @@ Friend Class FormMain
             ScreenFontSize = DisplayFontSize
 
             Dim I As Integer
-            For I = 1 To 4
+            For I = 1 To NFormData
                 If FormDataA(I).LoadF Then
                     Call SetDGVFont(FormDataA(I).DataGridView1)
                 End If
@@ -777,7 +777,7 @@ Friend Class FormMain
 
             '取消可能
             TextIndex = .DoIndex + 1
-            If TextIndex > 10 Then TextIndex = 0
+            If TextIndex > DoMax Then TextIndex = 0
             TextIndex = .DoMenu(TextIndex)
             If TextIndex < 0 Then
                 mnuReDo.Enabled = True
@@ -798,19 +798,19 @@ Friend Class FormMain
             mnuFind.Enabled = False
             mnuReplace.Enabled = False
 
-            Dim StartColumnNo, StartRowNo, EndColumnNo, EndRowNo As Integer
+            Dim StartRowNo, StartColumnNo, EndRowNo, EndColumnNo As Integer
 
-            GetSelectCells(.DataGridView1, StartColumnNo, StartRowNo, EndColumnNo, EndRowNo)
+            GetSelectCells(.DataGridView1, StartRowNo, StartColumnNo, EndRowNo, EndColumnNo)
 
             If Len(My.Computer.Clipboard.GetText) > 0 Then
                 mnuPaste.Enabled = True
             End If
-            If StartColumnNo < EndColumnNo Then
+            If StartRowNo < EndRowNo Then
                 mnuDuplicate.Enabled = True
             End If
             If .FormNo = 3 Then
-                If StartColumnNo < EndColumnNo And _
-                    StartRowNo = 1 And EndRowNo = 1 Then
+                If StartRowNo < EndRowNo And _
+                    StartColumnNo = 1 And EndColumnNo = 1 Then
                     mnuNumbering.Enabled = True
                 End If
             End If
@@ -820,7 +820,7 @@ Friend Class FormMain
                 mnuLineDelete.Enabled = True
             End If
 
-            If StartRowNo = EndRowNo Then
+            If StartColumnNo = EndColumnNo Then
                 mnuFind.Enabled = True
                 mnuReplace.Enabled = True
             End If
@@ -845,7 +845,7 @@ Friend Class FormMain
 
             '取消可能
             TextIndex = .DoIndex + 1
-            If TextIndex > 10 Then TextIndex = 0
+            If TextIndex > DoMax Then TextIndex = 0
             TextIndex = .DoMenu(TextIndex)
             If TextIndex < 0 Then
                 pumRedo.Enabled = True
@@ -866,19 +866,19 @@ Friend Class FormMain
             pumFind.Enabled = False
             pumReplace.Enabled = False
 
-            Dim StartColumnNo, StartRowNo, EndColumnNo, EndRowNo As Integer
+            Dim StartRowNo, StartColumnNo, EndRowNo, EndColumnNo As Integer
 
-            GetSelectCells(.DataGridView1, StartColumnNo, StartRowNo, EndColumnNo, EndRowNo)
+            GetSelectCells(.DataGridView1, StartRowNo, StartColumnNo, EndRowNo, EndColumnNo)
 
             If Len(My.Computer.Clipboard.GetText) > 0 Then
                 pumPaste.Enabled = True
             End If
-            If StartColumnNo < EndColumnNo Then
+            If StartRowNo < EndRowNo Then
                 pumDuplicate.Enabled = True
             End If
             If .FormNo = 3 Then
-                If StartColumnNo < EndColumnNo And _
-                    StartRowNo = 1 And EndRowNo = 1 Then
+                If StartRowNo < EndRowNo And _
+                    StartColumnNo = 1 And EndColumnNo = 1 Then
                     pumNumbering.Enabled = True
                 End If
             End If
@@ -888,7 +888,7 @@ Friend Class FormMain
                 pumLineDelete.Enabled = True
             End If
 
-            If StartRowNo = EndRowNo Then
+            If StartColumnNo = EndColumnNo Then
                 pumFind.Enabled = True
                 pumReplace.Enabled = True
             End If
@@ -910,11 +910,11 @@ Friend Class FormMain
         End If
 
         Try
-1:          swOpen(CurFile, False)
+            swOpen(CurFile, False)
 
             'バージョン5.03
 
-2:          swWriteData("5.03")                         'バージョン
+            swWriteData("5.03")                         'バージョン
             swWriteData(BelvarenPath)                       'ドリオスファイルのパス
 
             swWriteData(DisplayWidth)                   '表示設定"A"
@@ -934,11 +934,11 @@ Friend Class FormMain
             swWriteData(PrinterFontName)                'プリンタ設定"Font"
             swWriteData(PrinterFontSize)                'プリンタ設定"Size"
 
-            '履歴⽤のソート順の件数
+            '履歴用のソート順の件数
 
             swWriteData(NSort)
 
-            '履歴⽤のソート順
+            '履歴用のソート順
             Dim I As Integer
             For I = 1 To NSort
                 swWriteData(SortItem(I))
@@ -1031,10 +1031,10 @@ Friend Class FormMain
             srReadData(PrinterFontName)
             srReadData(PrinterFontSize)
 
-            '履歴⽤のソート順の件数
+            '履歴用のソート順の件数
             srReadData(NSort)
 
-            '履歴⽤のソート順
+            '履歴用のソート順
             For I = 1 To NSort
                 srReadData(SortItem(I))
                 srReadData(SortDownF(I))
@@ -1057,9 +1057,9 @@ Friend Class FormMain
 
         Try
 
-1:          swOpen(CurFile, False)
+            swOpen(CurFile, False)
 
-2:          swWriteData("5.03")                             'バージョン
+            swWriteData("5.03")                             'バージョン
             swWriteData(ProbPath)                           '問題の保存パス
             swWriteData(StudPath)                           '生徒の保存パス
             swWriteData(PassWord)                           'パスワード
@@ -1076,7 +1076,7 @@ Friend Class FormMain
             swWriteData(DisplayMarginRightE)             '表示設定"右"
             swWriteData(DisplayFontNameE)                '表示設定"Font"
             swWriteData(DisplayFontSizeE)                '表示設定"Size"
-            swWriteData(PaperNameE)                      'プリンタ設定"用紙"
+            swWriteData(PaperKindE)                      'プリンタ設定"用紙"
             swWriteData(PaperLandE)                      'プリンタ設定"横"
             swWriteData(PrinterMarginTopE)               'プリンタ設定"上"
             swWriteData(PrinterMarginBottomE)            'プリンタ設定"下"
@@ -1117,7 +1117,7 @@ Friend Class FormMain
             DisplayFontNameE = "ＭＳ ゴシック"
             DisplayFontSizeE = 11
 
-            PaperNameE = "B4"
+            PaperKindE = "B4"
             PaperLandE = False
             PrinterMarginTopE = 10
             PrinterMarginBottomE = 10
@@ -1145,7 +1145,7 @@ Friend Class FormMain
             srReadData(DisplayFontNameE)
             srReadData(DisplayFontSizeE)
 
-            srReadData(PaperNameE)
+            srReadData(PaperKindE)
             srReadData(PaperLandE)
             srReadData(PrinterMarginTopE)
             srReadData(PrinterMarginBottomE)

@@ -17,7 +17,7 @@ Partial Class FormReplace
 	End Sub
 	'System.Windows.Forms.Form デザイナーで必要です。
 	Private components As System.ComponentModel.IContainer
-	Public WithEvents txtRelaceWord As System.Windows.Forms.TextBox
+	Public WithEvents txtReplaceWord As System.Windows.Forms.TextBox
 	Public WithEvents txtSearchWord As System.Windows.Forms.TextBox
 	Public WithEvents btnCancel As System.Windows.Forms.Button
 	Public WithEvents btnAllReplace As System.Windows.Forms.Button
@@ -28,13 +28,13 @@ Partial Class FormReplace
 	Public WithEvents optSelect As System.Windows.Forms.RadioButton
 	Public WithEvents frmRange As System.Windows.Forms.GroupBox
 	Public WithEvents Frame1 As System.Windows.Forms.Panel
-	Public WithEvents lblRelaceWord As System.Windows.Forms.Label
+	Public WithEvents lblReplaceWord As System.Windows.Forms.Label
 	Public WithEvents lblSearchWord As System.Windows.Forms.Label
 	'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
 	'Windows フォーム デザイナーを使用して変更できます。
 	'コード エディタを使って変更しないでください。
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.txtRelaceWord = New System.Windows.Forms.TextBox()
+        Me.txtReplaceWord = New System.Windows.Forms.TextBox()
         Me.txtSearchWord = New System.Windows.Forms.TextBox()
         Me.Frame1 = New System.Windows.Forms.Panel()
         Me.btnCancel = New System.Windows.Forms.Button()
@@ -45,25 +45,25 @@ Partial Class FormReplace
         Me.optTop = New System.Windows.Forms.RadioButton()
         Me.optCurrent = New System.Windows.Forms.RadioButton()
         Me.optSelect = New System.Windows.Forms.RadioButton()
-        Me.lblRelaceWord = New System.Windows.Forms.Label()
+        Me.lblReplaceWord = New System.Windows.Forms.Label()
         Me.lblSearchWord = New System.Windows.Forms.Label()
         Me.Frame1.SuspendLayout()
         Me.frmRange.SuspendLayout()
         Me.SuspendLayout()
         '
-        'txtRelaceWord
+        'txtReplaceWord
         '
-        Me.txtRelaceWord.AcceptsReturn = True
-        Me.txtRelaceWord.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.txtReplaceWord.AcceptsReturn = True
+        Me.txtReplaceWord.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtRelaceWord.Location = New System.Drawing.Point(96, 40)
-        Me.txtRelaceWord.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.txtRelaceWord.Name = "txtRelaceWord"
-        Me.txtRelaceWord.Size = New System.Drawing.Size(253, 22)
-        Me.txtRelaceWord.TabIndex = 1
-        Me.txtRelaceWord.Tag = "1"
-        Me.txtRelaceWord.Text = "Text1"
-        Me.txtRelaceWord.Visible = False
+        Me.txtReplaceWord.Location = New System.Drawing.Point(96, 40)
+        Me.txtReplaceWord.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.txtReplaceWord.Name = "txtReplaceWord"
+        Me.txtReplaceWord.Size = New System.Drawing.Size(253, 22)
+        Me.txtReplaceWord.TabIndex = 1
+        Me.txtReplaceWord.Tag = "1"
+        Me.txtReplaceWord.Text = "Text1"
+        Me.txtReplaceWord.Visible = False
         '
         'txtSearchWord
         '
@@ -179,16 +179,16 @@ Partial Class FormReplace
         Me.optSelect.TabStop = True
         Me.optSelect.Text = "選択部分"
         '
-        'lblRelaceWord
+        'lblReplaceWord
         '
-        Me.lblRelaceWord.AutoSize = True
-        Me.lblRelaceWord.Location = New System.Drawing.Point(11, 40)
-        Me.lblRelaceWord.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.lblRelaceWord.Name = "lblRelaceWord"
-        Me.lblRelaceWord.Size = New System.Drawing.Size(67, 15)
-        Me.lblRelaceWord.TabIndex = 12
-        Me.lblRelaceWord.Text = "置換文字"
-        Me.lblRelaceWord.Visible = False
+        Me.lblReplaceWord.AutoSize = True
+        Me.lblReplaceWord.Location = New System.Drawing.Point(11, 40)
+        Me.lblReplaceWord.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblReplaceWord.Name = "lblReplaceWord"
+        Me.lblReplaceWord.Size = New System.Drawing.Size(67, 15)
+        Me.lblReplaceWord.TabIndex = 12
+        Me.lblReplaceWord.Text = "置換文字"
+        Me.lblReplaceWord.Visible = False
         '
         'lblSearchWord
         '
@@ -206,10 +206,10 @@ Partial Class FormReplace
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCancel
         Me.ClientSize = New System.Drawing.Size(372, 300)
-        Me.Controls.Add(Me.txtRelaceWord)
+        Me.Controls.Add(Me.txtReplaceWord)
         Me.Controls.Add(Me.txtSearchWord)
         Me.Controls.Add(Me.Frame1)
-        Me.Controls.Add(Me.lblRelaceWord)
+        Me.Controls.Add(Me.lblReplaceWord)
         Me.Controls.Add(Me.lblSearchWord)
         Me.KeyPreview = True
         Me.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)

@@ -3,9 +3,6 @@ Option Explicit On
 Friend Class FormReplace
     Inherits System.Windows.Forms.Form
     Public FormNo As Integer ''フォーム番号
-    Dim JN As Integer 'データ数
-    Dim IP As Integer 'データ数
-    Dim JP As Integer 'データ数
     Dim ChangeF As Boolean
     Dim I As Integer
     Dim I1 As Integer
@@ -16,19 +13,17 @@ Friend Class FormReplace
 
 
     Private Sub FormReplace_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim FormID As System.Windows.Forms.Form = Me
-        Dim Dummy As String = Nothing
-        LoadForm(FormID, Dummy)
+        LoadForm(Me, Nothing)
         SetObject(txtSearchWord.Font)
-        SetObject(txtRelaceWord.Font)
+        SetObject(txtReplaceWord.Font)
 
         txtSearchWord.Text = FWord
-        txtRelaceWord.Text = RWord
+        txtReplaceWord.Text = RWord
 
         ' The replace controls start hidden and are shown only in replace mode.
         If ReplaceF = True Then
-            lblRelaceWord.Visible = True
-            txtRelaceWord.Visible = True
+            lblReplaceWord.Visible = True
+            txtReplaceWord.Visible = True
             btnReplace.Visible = True
             btnAllReplace.Visible = True
         End If
@@ -57,11 +52,8 @@ Friend Class FormReplace
     End Sub
     Private Sub FormReplace_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         SaveForm(Me, Nothing)
-        With FormDataA(FormNo).DataGridView1
-
-        End With
     End Sub
-    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSearchWord.TextChanged, txtRelaceWord.TextChanged
+    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSearchWord.TextChanged, txtReplaceWord.TextChanged
         ' Editing either word disables Replace, so a replace cannot act on a match found for other
         ' text. A new search is needed first.
         btnReplace.Enabled = False
@@ -99,7 +91,7 @@ Friend Class FormReplace
     End Sub
     Private Sub GetData()
         FWord = txtSearchWord.Text
-        RWord = txtRelaceWord.Text
+        RWord = txtReplaceWord.Text
         If optCurrent.Checked = True Then
             ' The grid's zero-based indexes become one-based, matching the top-row start of 1 used
             ' below. The search covers the current column only, down to MMax.
@@ -126,10 +118,6 @@ Friend Class FormReplace
         optCurrent.Checked = True
         optSelect.Enabled = False
         ChangeF = False
-
-        With FormDataA(FormNo).DataGridView1
-
-        End With
 
     End Sub
 End Class

@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports VB = Microsoft.VisualBasic
 Friend Class FormSelectPro
 	Inherits System.Windows.Forms.Form
 	Public LoadF As Boolean
@@ -93,8 +92,6 @@ Friend Class FormSelectPro
 		' Keys.Shift is &H10000, so this integer division is nonzero whenever Shift, Control or
 		' Alt is held, and any nonzero result converts to True.
 		Dim Shift As Boolean = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Integer = eventArgs.X
-		Dim Y As Integer = eventArgs.Y
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Left Then
 			If Shift Then
 				DisplayProNo()

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Math
 Friend Class FormView
     Inherits System.Windows.Forms.Form
     '学習状況リスト
@@ -14,7 +13,7 @@ Friend Class FormView
     ''' StudP(I) is the Student index shown in grid row I-1. Index 0 is unused, so NStud may not
     ''' exceed 100.
     ''' </summary>
-    Private StudP(100) As Integer  '生徒リストポインター
+    Private StudP(MStud) As Integer  '生徒リストポインター
 
     'フォームの表示
     Private Sub FormView_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -134,11 +133,11 @@ Friend Class FormView
     Private Sub DataGridView1_ColumnWidthChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles DataGridView1.ColumnWidthChanged
         Dim Width As Integer = e.Column.Width, I, Col, SCo, ECo As Integer
 
-        Col = e.Column.Index + 1 '警告対応
+        Col = e.Column.Index + 1
         ' Widths restored during load must not spread to other columns, so this waits until LoadF
         ' is set.
         If LoadF = False Then Exit Sub
-        If DataGridView1.Columns(Col - 1).Selected = False Then Exit Sub '警告対応
+        If DataGridView1.Columns(Col - 1).Selected = False Then Exit Sub
         VBAll.GetSelectColumns(DataGridView1, SCo, ECo)
         If Col < SCo Or ECo < Col Then Exit Sub
         ' Setting Width raises ColumnWidthChanged again. The handler is detached so the loop does
@@ -154,8 +153,8 @@ Friend Class FormView
 
     '学習状況の設定
     Private Sub pumSetCond_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles pumSetCond.Click
-        Dim fssc As New FormViewCond
-        fssc.ShowDialog()
+        Dim frmFormViewCond As New FormViewCond
+        frmFormViewCond.ShowDialog()
         ' Reapplies the sort and the interval that the settings dialog may have changed.
         SetData()
         Timer1.Interval = ViewInterval * 1000
@@ -175,7 +174,7 @@ Friend Class FormView
     Private Sub pumDisplayHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pumDisplayHistory.Click
         ' Grid rows are in sorted order, so the row is mapped back through StudP to get the
         ' student.
-        PP = StudP(DataGridView1.CurrentCell.RowIndex + 1) '警告対応
+        PP = StudP(DataGridView1.CurrentCell.RowIndex + 1)
         Dim frm As New FormReport
         frm.MenuNo = 3
         frm.ShowDialog()
@@ -361,7 +360,7 @@ Friend Class FormView
 
             For PI = SJ To EJ
                 ' PI is a 1-based row number.
-                PrintOut(X(0), J, .Rows(PI - 1).HeaderCell.Value) '警告対応
+                PrintOut(X(0), J, .Rows(PI - 1).HeaderCell.Value)
                 For I = 1 To NC
                     PrintOut(X(I), J, .Rows(PI - 1).Cells(I - 1).Value)
                 Next

@@ -7,14 +7,14 @@ Friend Class FormViewCond
 	''' <summary>
 	''' Index 0 is unused. Indexes 1 to 3 match the sort rows and the radio buttons' Tag values.
 	''' </summary>
-	Dim optSortUp(3) As System.Windows.Forms.RadioButton
-	Dim optSortDown(3) As System.Windows.Forms.RadioButton
+	Dim optSortUp(MSort) As System.Windows.Forms.RadioButton
+	Dim optSortDown(MSort) As System.Windows.Forms.RadioButton
 	Dim NSort1 As Integer
-	Dim SortItem1(3) As Integer
-	Dim SortDownF1(3) As Boolean
+	Dim SortItem1(MSort) As Integer
+	Dim SortDownF1(MSort) As Boolean
 	Dim ViewInterval1 As Integer
 	
-	Private Sub FormSortCond_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub FormViewCond_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim i, NItem As Integer
 		NItem = StudItem.GetUpperBound(0)
 		VBAll.LoadForm(Me, Nothing)
@@ -43,7 +43,7 @@ Friend Class FormViewCond
 		TextBox1.Text = CStr(ViewInterval1)
 	End Sub
 	
-	Private Sub FormSortCond_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+	Private Sub FormViewCond_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		VBAll.SaveForm(Me, Nothing)
 		OkF = False
 	End Sub
@@ -94,11 +94,11 @@ Friend Class FormViewCond
 			SortItem1(i + 1) = SortItem1(i)
 			SortDownF1(i + 1) = SortDownF1(i)
 		Next i
-		If NSort1 < 3 Then NSort1 = NSort1 + 1
+		If NSort1 < MSort Then NSort1 = NSort1 + 1
 		SortItem1(NextSortItem) = SortItem0
 		SortDownF1(NextSortItem) = False
 		DisplaySort()
-		If NextSortItem < 3 Then
+		If NextSortItem < MSort Then
 			List2.SelectedIndex = NextSortItem
 		Else
 			List2.SelectedIndex = NextSortItem - 1
@@ -152,7 +152,7 @@ Friend Class FormViewCond
 		End If
 		If NewValue < 1 Then
 			ViewInterval1 = 1
-			TextBox1.Text = CStr(1)
+			TextBox1.Text = "1"
 		Else
 			ViewInterval1 = NewValue
 		End If
@@ -175,7 +175,7 @@ Friend Class FormViewCond
 			End If
 		Next i
 		' The blank row gives Insert a slot after the last entry.
-		If NSort1 < 3 Then
+		If NSort1 < MSort Then
 			List2.Items.Add("")
 		End If
 	End Sub
