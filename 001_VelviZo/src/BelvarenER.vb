@@ -16,34 +16,34 @@ Module BelvarenER
     Public StudPath As String           '生徒用フォルダのパス
     Public PassWord As String           'パスワード
     '出題条件
-    Public MSol As Integer              '解の数
-    Public MHint As Integer             'ヒント(手がかり)の数
-    Public NP As Integer                '並べ替え語
-    Public RS As Integer                '右の差
-    Public MAns As Integer              '解答数
-    Public MExam As Integer             '小テスト枚数
-    Public MPass As Integer             '合格テスト枚数
+    Public MSol As Integer              '解答請求回数
+    Public MHint As Integer             'ヒント請求回数
+    Public NP As Integer                '合格解答回数
+    Public RS As Integer                '合格正答率(％)
+    Public MAns As Integer              '解答回数
+    Public MExam As Integer             '例題請求回数
+    Public MPass As Integer             '後回し請求回数
     '印刷など
-    Public PrintF As Boolean            '解答などを印刷をする
-    Public LowF As Boolean              '問題を表示の薄字
-    Public RepeatF As Boolean           'ランダム問題とし繰り返す
-    Public FirstWord As String          '最初の語
-    Public StartWord As String           '開始の文字列
-    Public EndWord As String            '終了の文字列
-    Public LastWord As String           '最後の語
-    Public MR As Integer                '最低の数字での割り算を処理する為の数
+    Public PrintF As Boolean            '問題の印刷
+    Public LowF As Boolean              '低レベルの出題
+    Public RepeatF As Boolean           '問の繰り返し
+    Public FirstWord As String          '初回開始時実行文
+    Public StartWord As String           '学習開始時実行文
+    Public EndWord As String            '学習終了時実行文
+    Public LastWord As String           '全問終了時実行文
+    Public MR As Integer                '学習履歴領域（kバイト／生徒１人）
     Public HelloF As Boolean            '朝の挨拶
-    Public StoppedF As Boolean          'ストップウォッチ表示
+    Public StoppedF As Boolean          '不正防止
     Public SoundF As Boolean            '音を鳴らす
     '利用状況
     Public NMess As Integer             'メッセージ数
-    Public NGroup As Integer            '項目数
+    Public NGroup As Integer            'グループ数
     Public NLess As Integer             '単元数
     Public NStud As Integer             '生徒数
-    Public GroupNo As Integer           '項目NO
+    Public GroupNo As Integer           'グループNO
     Public StudentNo As Integer         '生徒NO
     '管理関連
-    Public GroupLoadF As Boolean        '項目をロードした
+    Public GroupLoadF As Boolean        'グループをロードした
     Public LessLoadF As Boolean         '単元をロードした
     Public MessLoadF As Boolean         'メッセージをロードした
     Structure StudentType
@@ -52,10 +52,10 @@ Module BelvarenER
         Dim Name As String              '生徒名
         Dim PNo As String               '問題NO
         Dim ProF As Integer             '問題作成中の処理
-        Dim NHint As Integer            'ヒント数
-        Dim NExam As Integer            '問題数
-        Dim NSol As Integer             '見た解数
-        Dim NPass As Integer            '合格問題数
+        Dim NHint As Integer            'ヒント請求回数
+        Dim NExam As Integer            '例題請求回数
+        Dim NSol As Integer             '解答請求回数
+        Dim NPass As Integer            '後回し請求回数
         Dim SheetNo As Integer          '紙面NO
         Dim Score As Integer            '得点
         Dim Sound As Integer            '音の状態

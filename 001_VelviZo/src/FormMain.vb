@@ -1063,7 +1063,7 @@ Friend Class FormMain
             swWriteData(ProbPath)                           '問題の保存パス
             swWriteData(StudPath)                           '生徒の保存パス
             swWriteData(PassWord)                           'パスワード
-            swWriteData(MR)                                 'MR制圧の単位時間
+            swWriteData(MR)                                 '学習履歴領域
 
             swWriteData(ScreenFontName)                         '画面のFont名
             swWriteData(ScreenFontSize)                         '画面のFontサイズ
