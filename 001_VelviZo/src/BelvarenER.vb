@@ -92,8 +92,8 @@ Module BelvarenER
 
 
     Public Sub DeleteProNo(ByRef W As String) '生徒の項目を消す
-        Dim Cn As Integer       '新章番号
-        Dim Sn As Integer       '新節番号
+        Dim Cn As Integer       '範囲の最後の節番号
+        Dim Sn As Integer       '最初の節番号
         Dim K As String         '種別
         Dim Len As Integer
         Dim W1 As String
