@@ -37,7 +37,7 @@ Friend Class FormData
         SetObject(DataGridView1.Font)
         SetObject(Text1.Font)
         Select Case FormNo
-            Case 1
+            Case PGroup
                 LoadGroup()
 
                 MMax = MGroup : JN = 1
@@ -47,7 +47,7 @@ Friend Class FormData
 
                 CaptionTop = "グループ"
                 WorkC = "グループ名"
-            Case 2
+            Case PLess
                 LoadLesson()
                 MMax = MLess : JN = 2
                 ColWidth(0) = 4
@@ -57,7 +57,7 @@ Friend Class FormData
                 CaptionTop = "講座"
                 WorkC = "講座名,問題"
 
-            Case 4
+            Case PMess
                 LoadMess()
                 MMax = MMess : JN = 1
                 ColWidth(0) = 4
@@ -66,7 +66,7 @@ Friend Class FormData
                 CaptionTop = "メッセージ"
                 WorkC = "メッセージ"
 
-            Case 3
+            Case PStud
                 LoadStud()
                 MMax = MStud : JN = 15
                 ColWidth(0) = 4
@@ -149,13 +149,13 @@ Friend Class FormData
             GetData()
             If WriteF Then
                 Select Case FormNo
-                    Case 1
+                    Case PGroup
                         SaveGroup()
-                    Case 2
+                    Case PLess
                         SaveLesson()
-                    Case 4
+                    Case PMess
                         SaveMess()
-                    Case 3
+                    Case PStud
                         SaveStud(3)
                         ' A cancelled student save keeps the window open. ChangeF is set again so
                         ' the grid is copied back on the next attempt.
@@ -170,9 +170,9 @@ Friend Class FormData
                 ' load code read them back.
                 SetKeyInt(Name1, "ColWidth" + Mid(Str(J), 2), DataGridView1.Columns(J - 1).Width)
             Next
-            If FormNo = 3 Then
-                ' Closing the student window re-enables and activates FormDataA(1).
-                FormDataA(1).Enabled = True : FormDataA(1).Activate()
+            If FormNo = PStud Then
+                ' Closing the student window re-enables and activates FormDataA(PGroup).
+                FormDataA(PGroup).Enabled = True : FormDataA(PGroup).Activate()
             End If
         End With
     End Sub
@@ -577,7 +577,7 @@ Friend Class FormData
     ''' range reaches past column 2.
     ''' </summary>
     Public Sub SetChangedStud(ByRef P As Integer, ByRef I1 As Integer, ByRef J1 As Integer, ByRef I2 As Integer, ByRef J2 As Integer)
-        If (FormNo = 3) Then
+        If (FormNo = PStud) Then
             If (J2 > 2) Then
                 For I As Integer = I1 To I2
                     ChangedStud(I) = True
@@ -710,23 +710,23 @@ Friend Class FormData
 
     Public Sub SetData()
         Select Case FormNo
-            Case 1
+            Case PGroup
                 NE = NGroup : SetNo()
                 For J As Integer = 1 To NGroup
                     DataGridView1.Rows(J - 1).Cells(0).Value = GName(J)
                 Next J
-            Case 2
+            Case PLess
                 NE = NLess : SetNo()
                 For J As Integer = 1 To NLess
                     DataGridView1.Rows(J - 1).Cells(0).Value = LName(J)
                     DataGridView1.Rows(J - 1).Cells(1).Value = LPNo(J)
                 Next J
-            Case 4
+            Case PMess
                 NE = NMess : SetNo()
                 For J As Integer = 1 To NMess
                     DataGridView1.Rows(J - 1).Cells(0).Value = Mess(J)
                 Next J
-            Case 3
+            Case PStud
                 Text = CaptionTop & "　" & GName(GroupNo)
                 NE = NStud : SetNo()
                 With DataGridView1
@@ -777,14 +777,14 @@ Friend Class FormData
         ' The count is the last non-empty row. Blank rows above it are kept as empty entries.
         NE = GetDataN()
         Select Case FormNo
-            Case 1
+            Case PGroup
                 NGroup = NE
                 With DataGridView1
                     For J As Integer = 1 To NGroup
                         GName(J) = CStr(.Rows(J - 1).Cells(0).Value)
                     Next J
                 End With
-            Case 2
+            Case PLess
                 NLess = NE
                 With DataGridView1
                     For J As Integer = 1 To NLess
@@ -792,14 +792,14 @@ Friend Class FormData
                         LPNo(J) = CStr(.Rows(J - 1).Cells(1).Value)
                     Next J
                 End With
-            Case 4
+            Case PMess
                 NMess = NE
                 With DataGridView1
                     For J As Integer = 1 To NMess
                         Mess(J) = CStr(.Rows(J - 1).Cells(0).Value)
                     Next J
                 End With
-            Case 3
+            Case PStud
                 NStud = NE
                 With DataGridView1
                     For J As Integer = 1 To NStud
@@ -900,11 +900,11 @@ Friend Class FormData
             LN As Integer, SN As Integer, IX As Integer, A As String, M1 As String = "",
             Workc As String, BP As String
         ' Static so the lines captured on page 1 remain for later pages. The text comes from
-        ' FormDataA(2), for the rows selected in this grid. Up to 80 rows fit, which matches the
+        ' FormDataA(PLess), for the rows selected in this grid. Up to 80 rows fit, which matches the
         ' course grid's MMax.
         Static SupP(MLess, 1) As String, SX1 As Integer, SX2 As Integer
         If PageNo = 1 Then
-            With BelvarenR.FormDataA(2).DataGridView1
+            With BelvarenR.FormDataA(PLess).DataGridView1
                 GetSelectRows(DataGridView1, SX1, SX2)
                 For J = SX1 To SX2
                     SupP(J, 0) = CStr(.Rows(J - 1).Cells(0).Value) : SupP(J, 1) = CStr(.Rows(J - 1).Cells(1).Value)

@@ -67,7 +67,7 @@ Friend Class FormMain
         CheckChapNameF = False
 
         StudentNo = 0
-        FormDataA(1).Show()
+        FormDataA(PGroup).Show()
 
         mnuHelpStartVerUp.Checked = GetSetting(ProjectSubFolder, "VerUp", "StartVerUpF", True.ToString)
         StartVerUp()
@@ -110,11 +110,11 @@ Friend Class FormMain
 
                 'ドリオスのデータ編集画面の時
                 Select Case FNo
-                    Case 2
+                    Case PLess
                         'データ編集画面のみ
                         mnuPrintLesson.Enabled = True
 
-                    Case 3
+                    Case PStud
 
                         'メガメニュー可能
                         mnuInitializeStudent.Enabled = True
@@ -188,7 +188,7 @@ Friend Class FormMain
         mnuStudent.Enabled = False
         mnuCondition.Enabled = False
 
-        If FormDataA(3).LoadF = False Then
+        If FormDataA(PStud).LoadF = False Then
             mnuGroup.Enabled = True
             mnuEnvironment.Enabled = True
         Else
@@ -205,7 +205,7 @@ Friend Class FormMain
             Dim FD As FormData = Me.ActiveMdiChild
             With FD
                 Select Case .FormNo
-                    Case 1
+                    Case PGroup
 
                         .GetText()
                         .GetData()
@@ -243,12 +243,12 @@ Friend Class FormMain
 
                 'ドリオスのデータ編集画面の時
                 Select Case FNo
-                    Case 1
-                        GroupNo = FormDataA(1).DataGridView1.CurrentCell.RowIndex + 1
+                    Case PGroup
+                        GroupNo = FormDataA(PGroup).DataGridView1.CurrentCell.RowIndex + 1
                         mnuDisplayReport.Enabled = True
                         mnuDeleteReport.Enabled = True
                         mnuView.Enabled = True
-                    Case 3
+                    Case PStud
                         mnuDisplayHistory.Enabled = True
                         mnuDeleteHistory.Enabled = True
                 End Select
@@ -304,8 +304,8 @@ Friend Class FormMain
 
                     If i = MsgBoxResult.Ok Then
 
-                        With FormDataA(3).DataGridView1
-                            Dim JN As Integer = FormDataA(3).JN
+                        With FormDataA(PStud).DataGridView1
+                            Dim JN As Integer = FormDataA(PStud).JN
 
                             For i = 1 To MStud
                                 Try
@@ -329,17 +329,17 @@ Friend Class FormMain
                             Next i
                         End With
 
-                        FormDataA(3).ChangeF = True
+                        FormDataA(PStud).ChangeF = True
 
                     End If
 
                 Case 3
                     LoadStud()
-                    FormDataA(3).SetData()
+                    FormDataA(PStud).SetData()
 
                 Case 4
-                    FormDataA(3).GetData()
-                    If FormDataA(3).WriteF = True Then
+                    FormDataA(PStud).GetData()
+                    If FormDataA(PStud).WriteF = True Then
                         SaveStud(4)
                     End If
 
@@ -429,7 +429,7 @@ Friend Class FormMain
 
                 Case 1
                     NGroup = MGroup
-                    FormEditShow(1)
+                    FormEditShow(PGroup)
 
                 Case 2
                     FormShow(My.Forms.FormSelectPro)
@@ -441,11 +441,11 @@ Friend Class FormMain
 
                 Case 3
                     NLess = MLess
-                    FormEditShow(2)
+                    FormEditShow(PLess)
 
                 Case 4
                     NMess = MMess
-                    FormEditShow(4)
+                    FormEditShow(PMess)
 
                 Case 6
 
@@ -454,12 +454,12 @@ Friend Class FormMain
                         Exit Sub
                     End If
 
-                    FormDataA(1).Enabled = False
+                    FormDataA(PGroup).Enabled = False
 
 
                     NStud = MStud
 
-                    FormEditShow(3)
+                    FormEditShow(PStud)
 
                 Case 7
 
@@ -808,7 +808,7 @@ Friend Class FormMain
             If StartRowNo < EndRowNo Then
                 mnuDuplicate.Enabled = True
             End If
-            If .FormNo = 3 Then
+            If .FormNo = PStud Then
                 If StartRowNo < EndRowNo And _
                     StartColumnNo = 1 And EndColumnNo = 1 Then
                     mnuNumbering.Enabled = True
@@ -876,7 +876,7 @@ Friend Class FormMain
             If StartRowNo < EndRowNo Then
                 pumDuplicate.Enabled = True
             End If
-            If .FormNo = 3 Then
+            If .FormNo = PStud Then
                 If StartRowNo < EndRowNo And _
                     StartColumnNo = 1 And EndColumnNo = 1 Then
                     pumNumbering.Enabled = True

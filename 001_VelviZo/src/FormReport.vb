@@ -23,7 +23,7 @@ Friend Class FormReport
                 srClose()
             Case 2
                 Me.Text = GName(GroupNo) & " の学習履歴"
-                GetSelectRows(FormDataA(3).DataGridView1, StartNo, EndNo)
+                GetSelectRows(FormDataA(PStud).DataGridView1, StartNo, EndNo)
                 For I = StartNo To EndNo
                     If IO.File.Exists(IO.Path.Combine(FnStudPath(), FNStudResult(I))) Then
                         A += "■ " & Student(I).Number & " " & Student(I).Name & vbNewLine & LoadResult(I)
