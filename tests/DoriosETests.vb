@@ -244,5 +244,19 @@ Public Class DoriosETests
         F.btnOK.PerformClick()
         Assert.Contains("分数の割り算がわかりません。", File.ReadAllText(Path.Combine(FnStudPath(), "Report.txt")))
     End Sub
+
+    ' VelviZo's 印刷スタイル for DoriosE, as its SaveDoriosE writes DoriosE.dat; the student has chosen none.
+    <Fact>
+    Public Sub TeachersPrintStyleIsUsedWhileTheStudentHasNone()
+        Dim Main = Setup()
+        swOpen(Path.Combine(BelvarenPath, "DoriosE.dat"), False)
+        For Each V In New Object() {"5.03", ProbPath, StudPath, "", 100, "ＭＳ ゴシック", 11, 200, 800, 1, 5, 1, 5, "ＭＳ ゴシック", 11, "A5", True, 12, 14, 16, 18, "ＭＳ 明朝", 13}
+            swWriteData(V)
+        Next
+        swClose()
+        Main.LoadDoriosE()                          ' then LoadPrintCond, as FormMain_Load does
+        GetType(FormMain).GetMethod("LoadPrintCond", NP_).Invoke(Main, Nothing)
+        Assert.Equal({"A5", "True", "12", "18", "13"}, {PaperKind, CStr(PaperLand), CStr(PrinterMarginTop), CStr(PrinterMarginRight), CStr(PrinterFontSize)})
+    End Sub
 End Class
 End Namespace

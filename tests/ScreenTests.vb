@@ -83,17 +83,39 @@ End Namespace
 
 Namespace DoriosE
 Public Class PrintStyleTests
-    ' DoriosE's 印刷スタイル is stored when it closes (FormMain_FormClosed) and read back at the next start.
+    ' ツール > 印刷スタイルの設定: キャンセル keeps what was there and stores nothing; OK stores the
+    ' style, and the next start reads it back.
     <Fact>
-    Public Sub PrintStyleIsKeptAcrossARestart()
+    Public Sub PrintStyleAcceptedWithOKIsKeptAcrossARestart()
         Dim NP = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim Main As New FormMain
-        PaperKind = "A5" : PaperLand = True : PrinterMarginTop = 12 : PrinterMarginLeft = 18 : PrinterFontName = "ＭＳ ゴシック" : PrinterFontSize = 13
-        GetType(FormMain).GetMethod("FormMain_FormClosed", NP).Invoke(Main, {Main, New FormClosedEventArgs(CloseReason.UserClosing)})
-        PaperKind = "B4" : PaperLand = False : PrinterMarginTop = 10 : PrinterMarginLeft = 10 : PrinterFontName = "ＭＳ 明朝" : PrinterFontSize = 11
+        Dim Choose = Sub(OK As Boolean)
+                         Dim T As New Timer With {.Interval = 50}
+                         AddHandler T.Tick, Sub()
+                                                For Each F In Application.OpenForms.OfType(Of FormSetPaper)().ToList()
+                                                    T.Stop()
+                                                    F.cmbPaper.Text = "A5" : F.chkLand.Checked = True : F.txtTop.Text = "12" : F.txtLeft.Text = "18"
+                                                    F.cmbFont.Text = "ＭＳ ゴシック" : F.txtSize.Text = "13"
+                                                    If OK Then F.btnOK.PerformClick() Else F.btnCancel.PerformClick()
+                                                Next
+                                            End Sub
+                         T.Start()
+                         GetType(FormMain).GetMethod("MenuTool_Click", NP).Invoke(Main, {Main.mnuSetPrint, EventArgs.Empty})
+                         T.Dispose()
+                     End Sub
+        Dim Kept = Function() {PaperKind, CStr(PaperLand), CStr(PrinterMarginTop), CStr(PrinterMarginLeft), PrinterFontName, CStr(PrinterFontSize)}
+        Dim Reset = Sub()
+                        PaperKind = "B4" : PaperLand = False : PrinterMarginTop = 10 : PrinterMarginLeft = 10 : PrinterFontName = "ＭＳ 明朝" : PrinterFontSize = 11
+                    End Sub
+        Reset()
+        Choose(False)
+        Assert.Equal({"B4", "False", "10", "10", "ＭＳ 明朝", "11"}, Kept())
+        Assert.Equal("", GetSetting(ProjectSubFolder, "PrintCond", "Kind"))
+        Choose(True)
+        Reset()
         GetType(FormMain).GetMethod("LoadPrintCond", NP).Invoke(Main, Nothing)
         DeleteSetting(ProjectSubFolder, "PrintCond")
-        Assert.Equal({"A5", "True", "12", "18", "ＭＳ ゴシック", "13"}, {PaperKind, CStr(PaperLand), CStr(PrinterMarginTop), CStr(PrinterMarginLeft), PrinterFontName, CStr(PrinterFontSize)})
+        Assert.Equal({"A5", "True", "12", "18", "ＭＳ ゴシック", "13"}, Kept())
     End Sub
 End Class
 End Namespace

@@ -257,7 +257,6 @@ System.Windows.Forms.ToolStripMenuItem
     Private Sub FormMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         SaveForm(Me, Nothing)
-        SavePrintCond()
 
         Dim W As String
         W = EndWord
@@ -479,16 +478,19 @@ System.Windows.Forms.ToolStripMenuItem
                 Case 7
                     DisplayHnt()
 
+                    frmDisplay(FHnt).SendToBack() 'Mono: 使用方法と同じく、後ろへ回してから上げる
                     frmDisplay(FHnt).Activate()
                 Case 8
                     DisplayExm()
                     ' frmDisplay(FExm) is activated only if ExmF(0) is set after DisplayExm.
                     If ExmF(0) Then
+                        frmDisplay(FExm).SendToBack()
                         frmDisplay(FExm).Activate()
                     End If
                 Case 9
                     DisplaySol()
 
+                    frmDisplay(FSol).SendToBack()
                     frmDisplay(FSol).Activate()
                 Case 11
 
@@ -704,6 +706,8 @@ System.Windows.Forms.ToolStripMenuItem
                     MenuNo = 0
                     Dim Dlg As FormSetPaper
                     Dlg = New FormSetPaper
+                    ' A style accepted with OK is kept for this student; キャンセル keeps nothing.
+                    AddHandler Dlg.btnOK.Click, AddressOf SavePrintCond
                     Dlg.ShowDialog()
 
             End Select
@@ -1014,16 +1018,16 @@ System.Windows.Forms.ToolStripMenuItem
 
         Section = "PrintCond"
 
-        ' Stored values are strings and are converted on assignment. A missing key gives the
-        ' default shown, which here is A4, not the B4 used in LoadDoriosE.
-        PaperKind = GetSetting(ProjectSubFolder, Section, "Kind", "A4")
-        PaperLand = GetSetting(ProjectSubFolder, Section, "Land", "False")
-        PrinterMarginTop = GetSetting(ProjectSubFolder, Section, "Top", "10")
-        PrinterMarginBottom = GetSetting(ProjectSubFolder, Section, "Bottom", "10")
-        PrinterMarginLeft = GetSetting(ProjectSubFolder, Section, "Left", "10")
-        PrinterMarginRight = GetSetting(ProjectSubFolder, Section, "Right", "10")
-        PrinterFontName = GetSetting(ProjectSubFolder, Section, "FontName", "ＭＳ 明朝")
-        PrinterFontSize = GetSetting(ProjectSubFolder, Section, "FontSize", "11")
+        ' Stored values are strings and are converted on assignment. A missing key keeps the
+        ' value LoadDoriosE read from DoriosE.dat.
+        PaperKind = GetSetting(ProjectSubFolder, Section, "Kind", PaperKind)
+        PaperLand = GetSetting(ProjectSubFolder, Section, "Land", PaperLand)
+        PrinterMarginTop = GetSetting(ProjectSubFolder, Section, "Top", PrinterMarginTop)
+        PrinterMarginBottom = GetSetting(ProjectSubFolder, Section, "Bottom", PrinterMarginBottom)
+        PrinterMarginLeft = GetSetting(ProjectSubFolder, Section, "Left", PrinterMarginLeft)
+        PrinterMarginRight = GetSetting(ProjectSubFolder, Section, "Right", PrinterMarginRight)
+        PrinterFontName = GetSetting(ProjectSubFolder, Section, "FontName", PrinterFontName)
+        PrinterFontSize = GetSetting(ProjectSubFolder, Section, "FontSize", PrinterFontSize)
 
     End Sub
 
